@@ -1,0 +1,163 @@
+Partial Public Class Main
+    Inherits System.Windows.Forms.Form
+
+#Region "METODOS U OBJETOS EXTRAS PARA EJECUTAR"
+
+    ''' <summary>
+    ''' The message is shown at 14 pt in red. With no argument, it shows "¡Error!".
+    ''' </summary>
+    Sub PreStatusError(Optional ByVal msg As String = "¡Error!")
+        txtPreStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
+        txtPreStatus.Text = msg
+        txtPreStatus.ForeColor = Color.Red
+    End Sub
+
+    Public Sub EnviarComandoActualizarGUIMessageBox()
+        ' The MessageBox call sits inside the Using block, so the Centered_MessageBox object lives
+        ' for exactly that one call.
+        Using New Centered_MessageBox(Me)
+            MessageBox.Show(Me.FiscalPrinter.GetMessageToShowBody(), Me.FiscalPrinter.GetMessageToShowTitle())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' This pairs with EnviarComandoActualizarGUIEnd. The tabs stay disabled from here until End
+    ''' runs.
+    ''' </summary>
+    Public Sub EnviarComandoActualizarGUIStart()
+        txtPreStatus.Text = ""
+        txtStatus.Text = Me.FiscalPrinter.GetEnviarComandoMsg()
+        txtStatus.Font = New Font("Tahoma", 8.25, FontStyle.Regular)
+        txtStatus.ForeColor = Color.Black
+        progressSendCommand.Style = ProgressBarStyle.Marquee
+        TabControl1.Enabled = False
+
+        ' Refresh repaints the form right away, so the cleared text, the marquee bar and the
+        ' disabled tabs show before the command runs, not only when this handler returns.
+        Refresh()
+    End Sub
+
+    Public Sub EnviarComandoActualizarGUIEnd()
+        ' The old pre-status is cleared first. On failure, PreStatusError then writes "¡Error!"
+        ' into it again.
+        txtPreStatus.Text = ""
+        txtStatus.Text = Me.FiscalPrinter.GetEnviarComandoMsg()
+        If Me.FiscalPrinter.GetEnviarComandoMsgSuccess() Then
+            txtStatus.Font = New Font("Tahoma", 8.25, FontStyle.Regular)
+            txtStatus.ForeColor = Color.Black
+        Else
+            txtStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
+            txtStatus.ForeColor = Color.Red
+            PreStatusError("¡Error!")
+        End If
+
+        ' The status is re-read only when the port is unavailable or a low-level DLL error
+        ' occurred. The tabs are re-enabled only after that re-read, so they stay locked while it
+        ' runs.
+        IsNotCommPortAvailableShowMessage()
+
+        progressSendCommand.Style = ProgressBarStyle.Continuous
+        TabControl1.Enabled = True
+    End Sub
+
+    Public Sub DLLNotFound()
+        Using New Centered_MessageBox(Me)
+            MessageBox.Show("¡Error! " & _
+                            vbLf & "             DLL 'EpsonFiscalInterface.dll' no encontrada.", _
+                            "SATF TM-T900FA")
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' This hides the normal status table and fills the form with the no-connection panel, which
+    ''' shows the in-progress text.
+    ''' </summary>
+    Public Sub DLLOnCommunication()
+        txtErrorWithoutConection.Text = StringCommunicationOnProgress
+        TableLayoutPanel2.Dock = DockStyle.Fill
+        TableLayoutPanel2.Visible = False
+        TableLayoutPanel_Status_NotConnection.Visible = True
+        TableLayoutPanel_Status_NotConnection.Dock = DockStyle.Fill
+    End Sub
+
+    ''' <summary>
+    ''' This only covers the progress bar and tabs. The status texts are left untouched.
+    ''' </summary>
+    Private Sub DisableButttonsOnCommand()
+        progressSendCommand.Style = ProgressBarStyle.Marquee
+        TabControl1.Enabled = False
+    End Sub
+
+    Private Sub EnableButttonsAfterCommand()
+        progressSendCommand.Style = ProgressBarStyle.Continuous
+        TabControl1.Enabled = True
+    End Sub
+
+    Private Sub AcercaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AcercaToolStripMenuItem.Click
+        ' The version is stored in the global before ShowDialog, so the dialog finds the current
+        ' value each time it opens.
+        MainGlobalVariables.DLLversion = FiscalPrinter.ObtenerVersionDLL()
+        dlgAbout.ShowDialog()
+    End Sub
+
+    Private Sub SalirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalirToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub PuertoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigFPToolStripMenuItem.Click, btnConfig.Click
+        ' The flag is cleared before the dialog opens, so a stale autodetect result from an
+        ' earlier run cannot trigger the second refresh. If the dialog returns OK and also
+        ' autodetected a port, the status is refreshed twice.
+        Config.UsedAutodetectCommPort = False
+        If Config.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            'Chequeo de los estados para presentacion grafica
+            Dim fs = False
+            Dim js = False
+            Dim hrb = False
+            RefreshFPStatus(fs, js, hrb, False)
+        End If
+
+        If Config.UsedAutodetectCommPort Then
+            Dim fs = False
+            Dim js = False
+            Dim hrb = False
+            RefreshFPStatus(fs, js, hrb, False)
+        End If
+
+        ' This runs whether the dialog was accepted or cancelled.
+        CallBack_FinishProcessOfMainVerticalMenu()
+
+    End Sub
+
+    Private Sub CommPortShow()
+        txtPortSelected.Text = "Puerto: " & FiscalPrinter.CommPortAvailableDescription
+    End Sub
+
+    ''' <summary>
+    ''' The status is refreshed if the port is unavailable, if a low-level DLL error is flagged, or
+    ''' both. In every other case this does nothing.
+    ''' </summary>
+    Private Sub IsNotCommPortAvailableShowMessage()
+        Dim CanShowMessage As Boolean = False
+
+
+        If Not FiscalPrinter.CommPortAvailable Then
+            CanShowMessage = True
+        End If
+
+        If IsDLLlowLevelCommunicationError() Then
+            CanShowMessage = True
+        End If
+
+        If CanShowMessage Then
+            Dim fs = False
+            Dim js = False
+            Dim hrb = False
+            RefreshFPStatus(fs, js, hrb, False)
+        End If
+
+    End Sub
+
+#End Region
+
+End Class

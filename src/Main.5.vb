@@ -1,0 +1,675 @@
+Imports System.IO
+
+Partial Public Class Main
+    Inherits System.Windows.Forms.Form
+
+#Region " Manejo de secuencias/documentos "
+
+    Private Sub btnSaveEvents_Click(sender As Object, e As EventArgs) Handles btnSaveEvents.Click
+        dlgSaveEvents.Title = "Seleccionar destino"
+        dlgSaveEvents.InitialDirectory = My.Computer.FileSystem.CombinePath(SatfMyDocumentsDirecotry, ".")
+        dlgSaveEvents.Filter = "Archivo de texto (*.TXT)|*.TXT"
+        dlgSaveEvents.FilterIndex = 2
+        ' Restores the process current directory after the dialog closes, so later relative paths
+        ' are not affected by where the user browsed.
+        dlgSaveEvents.RestoreDirectory = True
+        dlgSaveEvents.FileName = "Eventos impresora fiscal TM-T900.txt"
+
+        If dlgSaveEvents.ShowDialog() = DialogResult.OK Then
+            If dlgSaveEvents.FileName <> "" Then
+                ' The second argument is True, so choosing an existing file appends the log to it
+                ' rather than replacing it.
+                Using outputFile As New StreamWriter(dlgSaveEvents.FileName, True)
+                    outputFile.WriteLine(txtEventLog.Text)
+                End Using
+            End If
+        End If
+    End Sub
+
+    Private Sub btnGetEvents_Click(sender As Object, e As EventArgs) Handles btnGetEvents.Click
+        txtEventLog.Clear()
+        txtEventLog.Text = FiscalPrinter.GetEvents()
+
+        ' Called before DesconectarPuerto, the same order every handler here uses.
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+#End Region
+#Region " SAF / S-BF "
+
+    Private Sub PasteSAF()
+        Dim SAFText As String = ""
+
+        ' GetText returns an empty string when the clipboard holds no text, which clears txtSAF.
+        SAFText = My.Computer.Clipboard.GetText
+        txtSAF.Text = SAFText
+
+        VisualEffect_Select_SAF()
+    End Sub
+
+    Private Sub CopySAF()
+        Try
+            ' Clipboard.SetText throws on an empty string, and it also throws when the clipboard
+            ' is held by another process. In both cases the exception is swallowed and the
+            ' clipboard is left unchanged.
+            My.Computer.Clipboard.SetText(txtSAF.Text)
+        Catch
+        End Try
+    End Sub
+
+    Private Sub btnCopySAF_Click(sender As Object, e As EventArgs) Handles btnCopySAF.Click
+        CopySAF()
+    End Sub
+
+#End Region
+#Region " Encabezados y trailers "
+
+    Private Sub btnGetHT_Click(sender As Object, e As EventArgs) Handles btnGetHT.Click
+        Dim i As Integer = 1
+        Dim PH As String = ""
+        Dim ControlOption As Boolean
+
+        TextBox1.Clear()
+        TextBox2.Clear()
+        TextBox3.Clear()
+
+        ' A False status returns before any header or trailer is read. The boxes have already been
+        ' cleared by then.
+        ControlOption = FiscalPrinter.GetStatus()
+        If ControlOption = False Then
+            Exit Sub
+        End If
+
+        ' Positions 1 to 10 go to TextBox1 and 11 to 20 go to TextBox2. Once a read fails, later
+        ' positions are skipped, and the trailer loop then reads nothing either.
+        While i <= 20
+            If FiscalPrinter.ReturnCode = 0 Then
+                PH = FiscalPrinter.GetHeader(i)
+                If i < 10 Then
+                    TextBox1.AppendText(PH + Environment.NewLine)
+                End If
+                If i = 10 Then
+                    ' The tenth line gets no trailing newline so the box holds exactly ten lines.
+                    ' A trailing newline would add an empty eleventh entry to Lines.
+                    TextBox1.AppendText(PH)
+                End If
+                If i > 10 And i < 20 Then
+                    TextBox2.AppendText(PH + Environment.NewLine)
+                End If
+                If i = 20 Then
+                    ' No trailing newline, for the same ten-line reason as position 10.
+                    TextBox2.AppendText(PH)
+                End If
+            End If
+            i = i + 1
+        End While
+
+        i = 1
+        While i <= 10
+            If FiscalPrinter.ReturnCode = 0 Then
+                PH = FiscalPrinter.GetTrailer(i)
+                If i < 10 Then
+                    TextBox3.AppendText(PH + Environment.NewLine)
+                End If
+                If i = 10 Then
+                    ' No trailing newline, for the same ten-line reason as the header boxes.
+                    TextBox3.AppendText(PH)
+                End If
+            End If
+            i = i + 1
+        End While
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSendHeaders1_Click(sender As Object, e As EventArgs) Handles btnSendHeaders1.Click
+        Dim i As Integer
+        Dim MsgBox_Result As MsgBoxResult
+        Dim Temp As String()
+
+        Using New Centered_MessageBox(Me)
+            MsgBox_Result = MsgBox("Atención: Se setearan las lineas de encabezados correspondientes al emisor. ¿Desea continuar?", MsgBoxStyle.YesNo, "¡Advertencia!")
+        End Using
+
+        If MsgBox_Result = MsgBoxResult.Yes Then
+            Temp = TextBox1.Lines
+            ' Forces exactly ten entries (indexes 0 to 9): extra lines in the box are dropped and
+            ' missing ones become Nothing. With three typed lines, positions 4 to 10 are sent
+            ' Nothing. An empty box gives ten Nothing entries.
+            ReDim Preserve Temp(9)
+            ' The result is ignored, but the call sets ReturnCode, which gates the first
+            ' SetHeader. After any failed write the rest are skipped, because nothing else in the
+            ' loop changes ReturnCode.
+            FiscalPrinter.GetStatus()
+            For i = 0 To Temp.GetUpperBound(0)
+                If FiscalPrinter.ReturnCode = 0 Then
+                    ' Header positions are one-based, while the array index is zero-based.
+                    FiscalPrinter.SetHeader(i + 1, Temp(i))
+                End If
+            Next
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSendHeaders2_Click(sender As Object, e As EventArgs) Handles btnSendHeaders2.Click
+        Dim i As Integer
+        Dim MsgBox_Result As MsgBoxResult
+        Dim Temp As String()
+
+        Using New Centered_MessageBox(Me)
+            MsgBox_Result = MsgBox("Atención: Se setearan las lineas de encabezados correspondientes al cliente. ¿Desea continuar?",
+                                   MsgBoxStyle.YesNo, "¡Advertencia!")
+        End Using
+
+        If MsgBox_Result = MsgBoxResult.Yes Then
+            Temp = TextBox2.Lines
+            ' Same ten-entry rule as the issuer header block. Index 0 to 9 maps to positions 11 to
+            ' 20 through the +11 below.
+            ReDim Preserve Temp(9)
+            FiscalPrinter.GetStatus()
+            For i = 0 To Temp.GetUpperBound(0)
+                If FiscalPrinter.ReturnCode = 0 Then
+                    ' Index 0 maps to position 11, and index 9 maps to position 20.
+                    FiscalPrinter.SetHeader(i + 11, Temp(i))
+                End If
+            Next
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSendTrailers1_Click(sender As Object, e As EventArgs) Handles btnSendTrailers1.Click
+        Dim i As Integer
+        Dim MsgBox_Result As MsgBoxResult
+        Dim Temp As String()
+
+        Using New Centered_MessageBox(Me)
+            MsgBox_Result = MsgBox("Atención: Se setearan las lineas de cola. ¿Desea continuar?",
+                                   MsgBoxStyle.YesNo, "¡Advertencia!")
+        End Using
+
+        If MsgBox_Result = MsgBoxResult.Yes Then
+            Temp = TextBox3.Lines
+            ' Same ten-entry rule. Trailers use positions 1 to 10.
+            ReDim Preserve Temp(9)
+            FiscalPrinter.GetStatus()
+            For i = 0 To Temp.GetUpperBound(0)
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetTrailer(i + 1, Temp(i))
+                End If
+            Next
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnGetSAF_Click(sender As Object, e As EventArgs) Handles btnGetSAF.Click
+        txtSAF.Clear()
+        txtSAF.Text = FiscalPrinter.GetSAF()
+
+        VisualEffect_Select_SAF()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnGetSBF_Click(sender As Object, e As EventArgs) Handles btnGetSBF.Click
+        ' Only the mode number 3 is compared here. Any other mode takes the Else branch.
+        Const FiscalModeConst As Integer = 3
+        Dim MsgBox_Result As MsgBoxResult
+        FiscalPrinter.GetStatus()
+
+        RefreshFPStatus(False, False, False, False)
+
+        ' Only mode 3 (FiscalModeConst) asks for confirmation and requests deregistration. The
+        ' printed paper is the result in that case, and the user is told to power-cycle and then
+        ' request the SBF. In any other mode the code returned by GetSBF is shown in txtSAF.
+        If FiscalPrinter.FiscalMode = FiscalModeConst Then
+            Using New Centered_MessageBox(Me)
+                MsgBox_Result = MsgBox("Atención: Se dará de baja el equipo y pasará el equipo a modo entrenamiento. ¿Desea continuar?",
+                                       MsgBoxStyle.YesNo, "¡Advertencia!")
+            End Using
+
+            ' Answering No leaves the printer as is and calls DesconectarPuerto before returning.
+            If MsgBox_Result = MsgBoxResult.No Then
+                DesconectarPuerto()
+                Exit Sub
+            End If
+        End If
+
+        ' Cleared before both branches, so a previous code never stays visible after this request.
+        txtSAF.Clear()
+
+        If FiscalPrinter.FiscalMode = FiscalModeConst Then
+            FiscalPrinter.GetSBF()
+            ' The confirmation message is shown only when the deregistration request succeeded.
+            ' DesconectarPuerto runs on both outcomes.
+            If FiscalPrinter.ReturnCode = 0 Then
+                Using New Centered_MessageBox(Me)
+                    MsgBox_Result = MsgBox("Observe el papel impreso a fin de verificar la baja." & vbNewLine & vbNewLine & "Una vez que vuelva a encender la impresora fiscal. Podrá solicitar la SBF.", MsgBoxStyle.OkOnly, "¡Solicitud de baja fiscal!")
+                End Using
+            End If
+            DesconectarPuerto()
+        Else
+            txtSAF.Text = FiscalPrinter.GetSBF()
+
+            VisualEffect_Select_SAF()
+            RefreshFPStatus(False, False, False, False)
+
+            DesconectarPuerto()
+        End If
+
+    End Sub
+
+#End Region
+#Region " CAF "
+
+    Private Sub btnSendCAF_Click(sender As Object, e As EventArgs) Handles btnSendCAF.Click
+        Dim MsgBox_Result As MsgBoxResult
+
+        ' RefreshFPStatus runs only after a successful status read. On failure, DesconectarPuerto
+        ' runs and nothing is sent.
+        If FiscalPrinter.GetStatus() Then
+            RefreshFPStatus(False, False, False, False)
+        Else
+            DesconectarPuerto()
+            Exit Sub
+        End If
+
+        'verificar CAF
+        If txtCAF.Text.Length = 0 Then
+            txtStatus.Text = "Falta copiar/cargar CAF"
+            txtStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
+            txtStatus.ForeColor = Color.Red
+            DesconectarPuerto()
+            Exit Sub
+        End If
+
+        'verificar modo de la impresora
+        If FiscalPrinter.FiscalMode <> 2 Then
+            txtStatus.Text = "Impresora Fiscal no se encuentra en modo entrenamiento"
+            txtStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
+            txtStatus.ForeColor = Color.Red
+            DesconectarPuerto()
+            Exit Sub
+        End If
+
+        'verificar la responsabilidad frente al IVA
+        If FiscalPrinter.GetVATType = -1 Then
+            txtStatus.Text = "Falta configurar la responsabilidad frente al IVA"
+            txtStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
+            txtStatus.ForeColor = Color.Red
+            DesconectarPuerto()
+            Exit Sub
+        End If
+
+        If FiscalPrinter.GetStdVAT = "" Then
+            txtStatus.Text = "Falta configurar la tasa de IVA estándar"
+            txtStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
+            txtStatus.ForeColor = Color.Red
+            DesconectarPuerto()
+            Exit Sub
+        End If
+
+        Using New Centered_MessageBox(Me)
+            MsgBox_Result = MsgBox("Atención: Se pasará el equipo a modo fiscal. ¿Desea continuar?", MsgBoxStyle.YesNo, " ¡Advertencia!")
+        End Using
+        ' Any answer other than No continues to the mode change.
+        If MsgBox_Result = MsgBoxResult.No Then
+            DesconectarPuerto()
+            Exit Sub
+        End If
+
+        ' Steps run in a fixed order, and each runs only if the previous one left ReturnCode at 0,
+        ' so a failure skips everything after it. If the first ZClose fails, one TechTicket plus a
+        ' second ZClose is tried before giving up.
+        FiscalPrinter.ZClose()
+
+        If FiscalPrinter.ReturnCode <> 0 Then
+            FiscalPrinter.TechTicket()
+            If FiscalPrinter.ReturnCode = 0 Then
+                FiscalPrinter.ZClose()
+            End If
+        End If
+
+        ' SetCAF is reached only after a ZClose that succeeded, either directly or on the retry
+        ' above. The technical ticket, the closing and the fiscalization report follow, each gated
+        ' on the step before.
+        If FiscalPrinter.ReturnCode = 0 Then
+            FiscalPrinter.SetCAF(txtCAF.Text)
+            If FiscalPrinter.ReturnCode = 0 Then
+                FiscalPrinter.TechTicket()
+            End If
+            If FiscalPrinter.ReturnCode = 0 Then
+                FiscalPrinter.ZClose()
+            End If
+            If FiscalPrinter.ReturnCode = 0 Then
+                FiscalPrinter.PrintFiscalizeReport()
+            End If
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub PasteCAF()
+        Dim CAFText As String = ""
+
+        ' An empty clipboard gives an empty CAF. The send handler rejects that case through its
+        ' length check.
+        CAFText = My.Computer.Clipboard.GetText
+        txtCAF.Text = CAFText
+
+        VisualEffect_Select_CAF()
+    End Sub
+
+    Private Sub btnPasteCAF_Click(sender As Object, e As EventArgs) Handles btnPasteCAF.Click
+        PasteCAF()
+    End Sub
+
+#End Region
+#Region " Preferencias "
+
+    Private Sub btnGetPref_Click(sender As Object, e As EventArgs) Handles btnGetPref.Click
+        Dim ControlOption As Boolean
+
+        ' Cleared first so values from a previously selected receipt type don't linger in controls
+        ' that this type does not fill.
+        limpiarPreferencias()
+
+        ControlOption = FiscalPrinter.GetStatus()
+        If ControlOption = False Then
+            Exit Sub
+        End If
+
+        Select Case ComboBoxTipoComprobante.Text
+            Case "Todo (sólo enviar)"
+                Using New Centered_MessageBox(Me)
+                    MsgBox("No se pueden obtener las preferencias de todos los comprobantes, por favor seleccione un tipo de comprobante específico e inténtelo nuevamente.",
+                           MsgBoxStyle.Information, "Información")
+                End Using
+
+            Case "Tique/Tique Nota de crédito"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    ' These arguments are control properties. The printer values reach the
+                    ' controls only if the parameters are ByRef, in which case VB writes each
+                    ' property back after the call.
+                    FiscalPrinter.GetTckPref(CheckBoxImprimirTotalPagadoVuelto.Checked,
+                                             CheckBoxSepararEncabezadoYColas.Checked,
+                                             CheckBoxImprimirConsumidorFinal.Checked,
+                                             CheckBoxImprimirDomicilioComercial.Checked,
+                                             CheckBoxImprimirNombreFantasia.Checked,
+                                             CheckBoxImprimirIngresosBrutos.Checked,
+                                             CheckBoxImprimirLogoUsuario.Checked,
+                                             CheckBoxRealizarPagoAutomatico.Checked,
+                                             CheckBoxSepararMontoTotal.Checked,
+                                             CheckBoxImprimirCantidadesUnitarias.Checked,
+                                             CheckBoxImprimirQR.Checked,
+                                             TextBoxDescripcionPagoAutomatico.Text,
+                                             ComboBoxCodigoPagoAutomatico.SelectedIndex)
+                End If
+
+            Case "Tique Factura/Nota de débito"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.GetTckInvPref(CheckBoxImprimirTotalPagadoVuelto.Checked,
+                                                CheckBoxSepararEncabezadoYColas.Checked,
+                                                CheckBoxImprimirDomicilioComercial.Checked,
+                                                CheckBoxImprimirNombreFantasia.Checked,
+                                                CheckBoxImprimirIngresosBrutos.Checked,
+                                                CheckBoxImprimirLogoUsuario.Checked,
+                                                CheckBoxRealizarPagoAutomatico.Checked,
+                                                CheckBoxSepararMontoTotal.Checked,
+                                                CheckBoxImprimirQR.Checked,
+                                                TextBoxDescripcionPagoAutomatico.Text,
+                                                ComboBoxCodigoPagoAutomatico.SelectedIndex)
+                End If
+
+            Case "Nota de crédito"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.GetCrdNotePref(CheckBoxSepararEncabezadoYColas.Checked,
+                                                 CheckBoxImprimirDomicilioComercial.Checked,
+                                                 CheckBoxImprimirNombreFantasia.Checked,
+                                                 CheckBoxImprimirIngresosBrutos.Checked,
+                                                 CheckBoxImprimirLogoUsuario.Checked,
+                                                 CheckBoxSepararMontoTotal.Checked,
+                                                 CheckBoxImprimirQR.Checked)
+                End If
+
+            Case "DNFH genérico/uso interno"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.GetDNFPref(CheckBoxImprimirRazonSocial.Checked,
+                                             CheckBoxImprimirPuntoVenta.Checked,
+                                             CheckBoxImprimirNombreFantasia.Checked,
+                                             CheckBoxImprimirIngresosBrutos.Checked,
+                                             CheckBoxImprimirInicioActividades.Checked,
+                                             CheckBoxImprimirLogoUsuario.Checked,
+                                             CheckBoxImprimirDomicilioComercial.Checked,
+                                             CheckBoxImprimirDatosFiscales.Checked)
+                End If
+
+            Case "DNFHs"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.GetDNFHPref(CheckBoxImprimirDetallePagos.Checked,
+                                              CheckBoxSepararEncabezadoYColas.Checked,
+                                              CheckBoxImprimirNombreFantasia.Checked,
+                                              CheckBoxImprimirLogoUsuario.Checked,
+                                              CheckBoxSepararMontoTotal.Checked,
+                                              CheckBoxImprimirQR.Checked)
+                End If
+
+            Case Else
+                Using New Centered_MessageBox(Me)
+                    MsgBox("No se pueden obtener las preferencias, por favor seleccione un tipo de comprobante específico e inténtelo nuevamente.",
+                           MsgBoxStyle.Information, "Información")
+                End Using
+        End Select
+
+        If FiscalPrinter.ReturnCode = 0 Then
+            ' Each shared read runs only if all previous calls succeeded, so one failure leaves
+            ' the remaining controls as limpiarPreferencias left them.
+            CheckBoxRealizaCorteInteligente.Checked = FiscalPrinter.GetIntelCut()
+        End If
+        If FiscalPrinter.ReturnCode = 0 Then
+            ' The font index maps one to one, with no offset, unlike the density.
+            ComboBoxFuente.SelectedIndex = FiscalPrinter.GetFont()
+        End If
+        If FiscalPrinter.ReturnCode = 0 Then
+            ' Combo index 0 corresponds to density 1. For example, density 3 selects index 2, and
+            ' the write path adds the 1 back.
+            ComboBoxDensidad.SelectedIndex = (FiscalPrinter.GetDensity - 1)
+        End If
+        If FiscalPrinter.ReturnCode = 0 Then
+            CheckBoxImprimirArqueoDePagos.Checked = FiscalPrinter.GetPaymentSummary()
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSetPref_Click(sender As Object, e As EventArgs) Handles btnSetPref.Click
+        Dim ControlOption As Boolean
+
+        ControlOption = FiscalPrinter.GetStatus()
+        ' A False status returns before anything is written to the printer.
+        If ControlOption = False Then
+            Exit Sub
+        End If
+
+        ' Shared settings are written before the type-specific ones and regardless of the selected
+        ' type, including in Case Else.
+        If FiscalPrinter.ReturnCode = 0 Then
+            FiscalPrinter.SetIntelCut(CheckBoxRealizaCorteInteligente.Checked)
+        End If
+
+        If FiscalPrinter.ReturnCode = 0 Then
+            FiscalPrinter.SetFont(ComboBoxFuente.SelectedIndex)
+        End If
+
+        If FiscalPrinter.ReturnCode = 0 Then
+            ' Converts the zero-based combo index back to density. Index 0 is sent as 1.
+            FiscalPrinter.SetDensity(ComboBoxDensidad.SelectedIndex + 1)
+        End If
+
+        If FiscalPrinter.ReturnCode = 0 Then
+            FiscalPrinter.SetPaymentSummary(CheckBoxImprimirArqueoDePagos.Checked)
+        End If
+
+        ' Runs whatever the earlier writes returned, and the type-specific writes below are gated
+        ' on the ReturnCode this call leaves.
+        FiscalPrinter.GetPaymentSummary()
+
+        Select Case ComboBoxTipoComprobante.Text
+            ' Sends every receipt type's preferences from the same controls, in a fixed order,
+            ' stopping at the first failure.
+            Case "Todo (sólo enviar)"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetTckPref(CheckBoxImprimirTotalPagadoVuelto.Checked,
+                                             CheckBoxSepararEncabezadoYColas.Checked,
+                                             CheckBoxImprimirConsumidorFinal.Checked,
+                                             CheckBoxImprimirDomicilioComercial.Checked,
+                                             CheckBoxImprimirNombreFantasia.Checked,
+                                             CheckBoxImprimirIngresosBrutos.Checked,
+                                             CheckBoxImprimirLogoUsuario.Checked,
+                                             CheckBoxRealizarPagoAutomatico.Checked,
+                                             CheckBoxSepararMontoTotal.Checked,
+                                             CheckBoxImprimirCantidadesUnitarias.Checked,
+                                             CheckBoxImprimirQR.Checked,
+                                             TextBoxDescripcionPagoAutomatico.Text,
+                                             ComboBoxCodigoPagoAutomatico.SelectedIndex)
+                End If
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetTckInvPref(CheckBoxImprimirTotalPagadoVuelto.Checked,
+                                                CheckBoxSepararEncabezadoYColas.Checked,
+                                                CheckBoxImprimirDomicilioComercial.Checked,
+                                                CheckBoxImprimirNombreFantasia.Checked,
+                                                CheckBoxImprimirIngresosBrutos.Checked,
+                                                CheckBoxImprimirLogoUsuario.Checked,
+                                                CheckBoxRealizarPagoAutomatico.Checked,
+                                                CheckBoxSepararMontoTotal.Checked,
+                                                CheckBoxImprimirQR.Checked,
+                                                TextBoxDescripcionPagoAutomatico.Text,
+                                                ComboBoxCodigoPagoAutomatico.SelectedIndex)
+                End If
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetCrdNotePref(CheckBoxSepararEncabezadoYColas.Checked,
+                                                 CheckBoxImprimirDomicilioComercial.Checked,
+                                                 CheckBoxImprimirNombreFantasia.Checked,
+                                                 CheckBoxImprimirIngresosBrutos.Checked,
+                                                 CheckBoxImprimirLogoUsuario.Checked,
+                                                 CheckBoxSepararMontoTotal.Checked,
+                                                 CheckBoxImprimirQR.Checked)
+                End If
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetDNFPref(CheckBoxImprimirRazonSocial.Checked,
+                                             CheckBoxImprimirPuntoVenta.Checked,
+                                             CheckBoxImprimirNombreFantasia.Checked,
+                                             CheckBoxImprimirIngresosBrutos.Checked,
+                                             CheckBoxImprimirInicioActividades.Checked,
+                                             CheckBoxImprimirLogoUsuario.Checked,
+                                             CheckBoxImprimirDomicilioComercial.Checked,
+                                             CheckBoxImprimirDatosFiscales.Checked)
+                End If
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetDNFHPref(CheckBoxImprimirDetallePagos.Checked,
+                                              CheckBoxSepararEncabezadoYColas.Checked,
+                                              CheckBoxImprimirNombreFantasia.Checked,
+                                              CheckBoxImprimirLogoUsuario.Checked,
+                                              CheckBoxSepararMontoTotal.Checked,
+                                              CheckBoxImprimirQR.Checked)
+                End If
+
+            Case "Tique/Tique Nota de crédito"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetTckPref(CheckBoxImprimirTotalPagadoVuelto.Checked,
+                                             CheckBoxSepararEncabezadoYColas.Checked,
+                                             CheckBoxImprimirConsumidorFinal.Checked,
+                                             CheckBoxImprimirDomicilioComercial.Checked,
+                                             CheckBoxImprimirNombreFantasia.Checked,
+                                             CheckBoxImprimirIngresosBrutos.Checked,
+                                             CheckBoxImprimirLogoUsuario.Checked,
+                                             CheckBoxRealizarPagoAutomatico.Checked,
+                                             CheckBoxSepararMontoTotal.Checked,
+                                             CheckBoxImprimirCantidadesUnitarias.Checked,
+                                             CheckBoxImprimirQR.Checked,
+                                             TextBoxDescripcionPagoAutomatico.Text,
+                                             ComboBoxCodigoPagoAutomatico.SelectedIndex)
+                End If
+
+            Case "Tique Factura/Nota de débito"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetTckInvPref(CheckBoxImprimirTotalPagadoVuelto.Checked,
+                                                CheckBoxSepararEncabezadoYColas.Checked,
+                                                CheckBoxImprimirDomicilioComercial.Checked,
+                                                CheckBoxImprimirNombreFantasia.Checked,
+                                                CheckBoxImprimirIngresosBrutos.Checked,
+                                                CheckBoxImprimirLogoUsuario.Checked,
+                                                CheckBoxRealizarPagoAutomatico.Checked,
+                                                CheckBoxSepararMontoTotal.Checked,
+                                                CheckBoxImprimirQR.Checked,
+                                                TextBoxDescripcionPagoAutomatico.Text,
+                                                ComboBoxCodigoPagoAutomatico.SelectedIndex)
+                End If
+
+            Case "Nota de crédito"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetCrdNotePref(CheckBoxSepararEncabezadoYColas.Checked,
+                                                 CheckBoxImprimirDomicilioComercial.Checked,
+                                                 CheckBoxImprimirNombreFantasia.Checked,
+                                                 CheckBoxImprimirIngresosBrutos.Checked,
+                                                 CheckBoxImprimirLogoUsuario.Checked,
+                                                 CheckBoxSepararMontoTotal.Checked,
+                                                 CheckBoxImprimirQR.Checked)
+                End If
+
+            Case "DNFH genérico/uso interno"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetDNFPref(CheckBoxImprimirRazonSocial.Checked,
+                                             CheckBoxImprimirPuntoVenta.Checked,
+                                             CheckBoxImprimirNombreFantasia.Checked,
+                                             CheckBoxImprimirIngresosBrutos.Checked,
+                                             CheckBoxImprimirInicioActividades.Checked,
+                                             CheckBoxImprimirLogoUsuario.Checked,
+                                             CheckBoxImprimirDomicilioComercial.Checked,
+                                             CheckBoxImprimirDatosFiscales.Checked)
+                End If
+
+            Case "DNFHs"
+                If FiscalPrinter.ReturnCode = 0 Then
+                    FiscalPrinter.SetDNFHPref(CheckBoxImprimirDetallePagos.Checked,
+                                              CheckBoxSepararEncabezadoYColas.Checked,
+                                              CheckBoxImprimirNombreFantasia.Checked,
+                                              CheckBoxImprimirLogoUsuario.Checked,
+                                              CheckBoxSepararMontoTotal.Checked,
+                                              CheckBoxImprimirQR.Checked)
+                End If
+
+            ' Reached when the text matches no case. The shared settings above have already been
+            ' written by this point.
+            Case Else
+                Using New Centered_MessageBox(Me)
+                    MsgBox("No se pueden configurar las preferencias particulares de un tipo de documento especifico." & " Por favor seleccione un tipo de comprobante específico e inténtelo nuevamente.",
+                           MsgBoxStyle.Information, "Información")
+                End Using
+        End Select
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+#End Region
+End Class
