@@ -16,7 +16,7 @@ Partial Public Class Main
         ' The MessageBox call sits inside the Using block, so the Centered_MessageBox object lives
         ' for exactly that one call.
         Using New Centered_MessageBox(Me)
-            MessageBox.Show(Me.FiscalPrinter.GetMessageToShowBody(), Me.FiscalPrinter.GetMessageToShowTitle())
+            MessageBox.Show(FiscalPrinter.GetMessageToShowBody(), FiscalPrinter.GetMessageToShowTitle())
         End Using
     End Sub
 
@@ -26,7 +26,7 @@ Partial Public Class Main
     ''' </summary>
     Public Sub EnviarComandoActualizarGUIStart()
         txtPreStatus.Text = ""
-        txtStatus.Text = Me.FiscalPrinter.GetEnviarComandoMsg()
+        txtStatus.Text = FiscalPrinter.GetEnviarComandoMsg()
         txtStatus.Font = New Font("Tahoma", 8.25, FontStyle.Regular)
         txtStatus.ForeColor = Color.Black
         progressSendCommand.Style = ProgressBarStyle.Marquee
@@ -41,8 +41,8 @@ Partial Public Class Main
         ' The old pre-status is cleared first. On failure, PreStatusError then writes "¡Error!"
         ' into it again.
         txtPreStatus.Text = ""
-        txtStatus.Text = Me.FiscalPrinter.GetEnviarComandoMsg()
-        If Me.FiscalPrinter.GetEnviarComandoMsgSuccess() Then
+        txtStatus.Text = FiscalPrinter.GetEnviarComandoMsg()
+        If FiscalPrinter.GetEnviarComandoMsgSuccess() Then
             txtStatus.Font = New Font("Tahoma", 8.25, FontStyle.Regular)
             txtStatus.ForeColor = Color.Black
         Else
@@ -156,6 +156,59 @@ Partial Public Class Main
             RefreshFPStatus(fs, js, hrb, False)
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' The printer library writes its communication log into the folder the program started in.
+    ''' </summary>
+    Private Const CommunicationLogLibraryFile As String = "EpsonFiscalInterface.log"
+    Private Const CommunicationLogFile As String = "registro_comunicacion.txt"
+
+    Private Sub delete_satf_desktop_shortcut_old_vesions()
+        Try
+            Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+            Dim current As String = My.Application.Info.Version.ToString()
+            For Each shortcut As String In IO.Directory.GetFiles(desktop, "SATF*.lnk")
+                If Not IO.Path.GetFileName(shortcut).Contains(current) Then IO.File.Delete(shortcut)
+            Next
+        Catch ex As Exception
+            Dim exDummy As Exception = ex
+        End Try
+    End Sub
+
+    Private Sub create_saft_desktop_folder()
+        Try
+            IO.Directory.CreateDirectory(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "SATF"))
+        Catch ex As Exception
+            Dim exDummy As Exception = ex
+        End Try
+    End Sub
+
+    Private Sub create_satf_my_documents_directory()
+        SatfMyDocumentsDirecotry = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "SATF")
+        IO.Directory.CreateDirectory(SatfMyDocumentsDirecotry)
+    End Sub
+
+    Private Sub create_satf_download_directory()
+        SatfMyDocumentsDirecotryDownload = IO.Path.Combine(SatfMyDocumentsDirecotry, "Descargas")
+        IO.Directory.CreateDirectory(SatfMyDocumentsDirecotryDownload)
+        download_directory.Text = SatfMyDocumentsDirecotryDownload
+    End Sub
+
+    Private Sub create_satf_logo_directory()
+        SatfMyDocumentsDirecotryLogos = IO.Path.Combine(SatfMyDocumentsDirecotry, "Logos")
+        IO.Directory.CreateDirectory(SatfMyDocumentsDirecotryLogos)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the log the library kept since logging was last activated into the SATF documents
+    ''' folder and hands its text back in log.
+    ''' </summary>
+    Private Sub _create_communication_log(ByRef log As String)
+        Dim library_log As String = IO.Path.Combine(FiscalPrinter.AppDirectory, CommunicationLogLibraryFile)
+        If Not IO.File.Exists(library_log) Then Exit Sub
+        log = IO.File.ReadAllText(library_log, System.Text.Encoding.Default)
+        IO.File.WriteAllText(IO.Path.Combine(SatfMyDocumentsDirecotry, CommunicationLogFile), log)
     End Sub
 
 #End Region

@@ -668,7 +668,7 @@ Partial Public Class Main
                 strTodo1 = "" + "{\rtf1\ansi"
                 ' The empty first entry makes index 0 the default color, so \cf1 is dark blue,
                 ' \cf2 gold and \cf3 red.
-                strTodo1 = strTodo1 + "{\colortbl; \red0\green0\blue139; \red255\green215\blue0; \red226\green18\blue29;}"
+                strTodo1 = strTodo1 + "{\colortbl;\red0\green0\blue139;\red255\green215\blue0;\red226\green18\blue29;}"
                 strTodo1 = strTodo1 + strMachineInformation
                 strTodo1 = strTodo1 + strMachineDateTime
                 strTodo1 = strTodo1 + strMachineZQtyAndRemaining
@@ -680,7 +680,7 @@ Partial Public Class Main
                 'Lado derecho
 
                 strTodo2 = "" + "{\rtf1\ansi"
-                strTodo2 = strTodo2 + "{\colortbl; \red0\green0\blue139; \red255\green215\blue0; \red226\green18\blue29;}"
+                strTodo2 = strTodo2 + "{\colortbl;\red0\green0\blue139;\red255\green215\blue0;\red226\green18\blue29;}"
                 strTodo2 = strTodo2 + strMachineSerialization
                 strTodo2 = strTodo2 + strMachineFiscalization
 

@@ -63,6 +63,33 @@ Partial Public Class Main
         CopySAF()
     End Sub
 
+    ''' <summary>
+    ''' Shows the hidden txtSAF in the visible box, selected, its decoded content on the
+    ''' "Contenido" page and the serial number, and goes back to the "Original" page.
+    ''' </summary>
+    Private Sub VisualEffect_Select_SAF()
+        txtSAF_visible_for_user.Text = txtSAF.Text
+        txtSAF_visible_for_user.SelectAll()
+        SAF_uncrypted.Text = DecodeBase64Text(txtSAF.Text)
+        serial_number_SAF_SBF.Text = MachineSerialNumber
+        TabControl_SAF_SBF.SelectedTab = TabPage_SAF_SBF_encrypted
+    End Sub
+
+    ''' <summary>
+    ''' The text a base64 blob holds, or "" when it is not base64 or does not decode to text.
+    ''' </summary>
+    Private Function DecodeBase64Text(ByVal blob As String) As String
+        Try
+            Dim text As String = System.Text.Encoding.Default.GetString(Convert.FromBase64String(blob.Trim))
+            For Each c As Char In text
+                If Char.IsControl(c) AndAlso Not Char.IsWhiteSpace(c) Then Return ""
+            Next
+            Return text
+        Catch
+            Return ""
+        End Try
+    End Function
+
 #End Region
 #Region " Encabezados y trailers "
 
@@ -380,6 +407,22 @@ Partial Public Class Main
         PasteCAF()
     End Sub
 
+    Private Sub CopyCAF()
+        Try
+            ' Same as CopySAF: an empty text or a busy clipboard leaves the clipboard unchanged.
+            My.Computer.Clipboard.SetText(txtCAF.Text)
+        Catch
+        End Try
+    End Sub
+
+    Private Sub VisualEffect_Select_CAF()
+        txtCAF_visible_for_user.Text = txtCAF.Text
+        txtCAF_visible_for_user.SelectAll()
+        CAF_uncrypted.Text = DecodeBase64Text(txtCAF.Text)
+        serial_number_CAF.Text = MachineSerialNumber
+        TabControl_CAF.SelectedTab = TabPage_CAF_encrypted
+    End Sub
+
 #End Region
 #Region " Preferencias "
 
@@ -669,6 +712,21 @@ Partial Public Class Main
         RefreshFPStatus(False, False, False, False)
 
         DesconectarPuerto()
+    End Sub
+
+    Private Sub limpiarPreferencias()
+        For Each check As CheckBox In New CheckBox() {CheckBoxSepararMontoTotal, CheckBoxImprimirCantidadesUnitarias,
+                                                      CheckBoxRealizaCorteInteligente, CheckBoxImprimirTotalPagadoVuelto,
+                                                      CheckBoxRealizarPagoAutomatico, CheckBoxImprimirArqueoDePagos,
+                                                      CheckBoxSepararEncabezadoYColas, CheckBoxImprimirConsumidorFinal,
+                                                      CheckBoxImprimirDomicilioComercial, CheckBoxImprimirNombreFantasia,
+                                                      CheckBoxImprimirIngresosBrutos, CheckBoxImprimirLogoUsuario,
+                                                      CheckBoxImprimirQR, CheckBoxImprimirRazonSocial, CheckBoxImprimirPuntoVenta,
+                                                      CheckBoxImprimirInicioActividades, CheckBoxImprimirDatosFiscales,
+                                                      CheckBoxImprimirDetallePagos}
+            check.Checked = False
+        Next
+        TextBoxDescripcionPagoAutomatico.Text = ""
     End Sub
 
 #End Region

@@ -1,0 +1,58 @@
+''' <summary>
+''' The start: the program as a user starts it, in its own process under the same display.
+''' </summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartOpensTheWindowOnPrincipalWithItsFolders()
+        Dim home As String = IO.Path.Combine(IO.Path.GetTempPath(), "satf-home-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(home)
+        ' A display of its own, so that no other window of the tests answers for the program's.
+        Dim display As String = ":" & (200 + Process.GetCurrentProcess().Id Mod 500)
+        Dim screen As Process = Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1600x1000x24") With {.UseShellExecute = False})
+        Threading.Thread.Sleep(1500)
+        Dim exe As String = GetType(SATF.Main).Assembly.Location
+        Dim info As New ProcessStartInfo("mono", """" & exe & """") With {
+            .WorkingDirectory = IO.Path.GetDirectoryName(exe), .UseShellExecute = False,
+            .RedirectStandardError = True, .RedirectStandardOutput = True}
+        info.EnvironmentVariables("HOME") = home
+        info.EnvironmentVariables("DISPLAY") = display
+        info.EnvironmentVariables("EPSON_STANDIN_PAPER") = IO.Path.Combine(home, "paper.txt")
+        Using program As Process = Process.Start(info)
+            Try
+                Dim found As Boolean = False
+                For i As Integer = 1 To 60
+                    If WindowExists(display, "^Mivolix SATF TM-T900FA$") Then found = True : Exit For
+                    Threading.Thread.Sleep(500)
+                Next
+                Assert.True(found, "no window titled Mivolix SATF TM-T900FA")
+                Threading.Thread.Sleep(1000)
+                Assert.False(WindowExists(display, "^SATF TM-T900FA$"), "an error box is open")
+                Assert.False(program.HasExited)
+                Dim folders As String() = IO.Directory.GetDirectories(home, "SATF", IO.SearchOption.AllDirectories)
+                Assert.Contains(folders, Function(f) IO.Directory.Exists(IO.Path.Combine(f, "Descargas")) AndAlso IO.Directory.Exists(IO.Path.Combine(f, "Logos")))
+            Finally
+                If Not program.HasExited Then program.Kill()
+                screen.Kill()
+            End Try
+        End Using
+    End Sub
+
+    Private Function WindowExists(display As String, name As String) As Boolean
+        Dim info As New ProcessStartInfo("xdotool", "search --name """ & name & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        info.EnvironmentVariables("DISPLAY") = display
+        Using search As Process = Process.Start(info)
+            Dim output As String = search.StandardOutput.ReadToEnd()
+            search.WaitForExit()
+            Return output.Trim().Length > 0
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub WindowStartsOnPrincipalWithEveryTabTitled()
+        Dim titles As String() = Ui.Run(Function(w) w.TabControl1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text).ToArray())
+        Assert.Equal(11, titles.Length)
+        Assert.DoesNotContain(titles, Function(t) t.Trim() = "")
+        Assert.Equal("Puerto: USB", Ui.Run(Function(w) w.txtPortSelected.Text))
+    End Sub
+End Class
