@@ -104,6 +104,51 @@ Partial Public Class Main
         Me.Close()
     End Sub
 
+    Private Sub VerRegistroDeComunicaciónLOGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerRegistroDeComunicaciónLOGToolStripMenuItem.Click
+        Try
+            ' The system opens the text file with its own program for text files.
+            Process.Start(IO.Path.Combine(SatfMyDocumentsDirecotry, CommunicationLogFile))
+        Catch ex As Exception
+            Using New Centered_MessageBox(Me)
+                MessageBox.Show(ex.Message, "Registro de comunicación")
+            End Using
+        End Try
+    End Sub
+
+    Private Sub ConfigAfipCommunication_Click(sender As Object, e As EventArgs) Handles ConfigAfipCommunication.Click
+        TabControl1.SelectedTab = TabPage12
+    End Sub
+
+    ''' <summary>
+    ''' The Principal tab is titled with its Ctrl+P shortcut while another tab is shown.
+    ''' </summary>
+    Private Sub TabControl1_Selected(sender As Object, e As TabControlEventArgs) Handles TabControl1.Selected
+        TabPageMainActive = e.TabPage Is TabPage1
+        TabPage1.Text = If(TabPageMainActive, PrincipalTabName, PrincipalTabCtrlName)
+        TabPagePrevious = e.TabPage
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+P brings back the Principal tab; F5 to F8 select the pages whose titles name them.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        Select Case keyData
+            Case Keys.Control Or Keys.P
+                TabControl1.SelectedTab = TabPage1
+            Case Keys.F5
+                TabControl_SAF_SBF.SelectedTab = TabPage_SAF_SBF_encrypted
+            Case Keys.F6
+                TabControl_SAF_SBF.SelectedTab = TabPage_SAF_SBF_uncrypted
+            Case Keys.F7
+                TabControl_CAF.SelectedTab = TabPage_CAF_encrypted
+            Case Keys.F8
+                TabControl_CAF.SelectedTab = TabPage_CAF_uncrypted
+            Case Else
+                Return MyBase.ProcessCmdKey(msg, keyData)
+        End Select
+        Return True
+    End Function
+
     Private Sub PuertoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigFPToolStripMenuItem.Click, btnConfig.Click
         ' The flag is cleared before the dialog opens, so a stale autodetect result from an
         ' earlier run cannot trigger the second refresh. If the dialog returns OK and also

@@ -260,6 +260,21 @@ Partial Public Class Main
         Call CallBack_FinishProcessOfMainVerticalMenu()
     End Sub
 
+    Private Sub btnInfoMachine_Click(sender As Object, e As EventArgs) Handles btnInfoMachine.Click
+        FiscalPrinter.ReportMachineInformation()
+        Call CallBack_FinishProcessOfMainVerticalMenu()
+    End Sub
+
+    Private Sub btnJournalStatus_Click(sender As Object, e As EventArgs) Handles btnJournalStatus.Click
+        FiscalPrinter.ReportJournalStus()
+        Call CallBack_FinishProcessOfMainVerticalMenu()
+    End Sub
+
+    Private Sub btnAudit_Click(sender As Object, e As EventArgs) Handles btnAudit.Click
+        FiscalPrinter.AuditGeneral()
+        Call CallBack_FinishProcessOfMainVerticalMenu()
+    End Sub
+
     Private Sub ResetFPStatus()
         Call CommPortShow()
 

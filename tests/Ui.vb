@@ -36,6 +36,12 @@ Public Module Ui
         thread.IsBackground = True
         thread.Start()
         started.WaitOne()
+        ' Windows Forms objects left to the finalizer crash Mono's drawing library at exit.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() window.Invoke(Sub()
+                                                                                 For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                                                     open.Dispose()
+                                                                                 Next
+                                                                             End Sub)
     End Sub
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)

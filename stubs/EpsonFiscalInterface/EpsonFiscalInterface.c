@@ -63,7 +63,7 @@ typedef struct { int number; char date[7]; int downloaded, confirmed; } ZClosure
 typedef struct { int code, number, z; char *text; } StoredDoc;
 
 /* ---- the printer's state ---- */
-static int loaded, connected, port_speed, printer_speed = 115200;
+static int loaded, connected, port_speed, printer_speed = 115200, next_speed;
 static char port[64], printer_port[64] = "0", paper_path[1024] = "paper.txt";
 static long clock_offset;
 static int mode = 2, tech_mode, day_open, drawer_open, pid_usb;
@@ -442,8 +442,8 @@ static int run(int cmd, int ext, char **f, int nf) {
     case 0x000A: {
         static const int speeds[] = {38400, 19200, 9600, 57600, 115200};
         if (ext > 4) return RC_EXTENSION;
-        printer_speed = speeds[ext];
-        event("Velocidad %d", printer_speed);
+        next_speed = speeds[ext];
+        event("Velocidad %d", next_speed);
         return 0;
     }
     case 0x000F: pid_usb = ext; event("PID USB %d", ext); return 0;
@@ -818,11 +818,17 @@ static void log_line(const char *dir, const char *text) {
 int ConfigurarPuerto(const char *p) { load(); snprintf(port, sizeof port, "%s", p ? p : ""); return 0; }
 int ConfigurarVelocidad(int v) { load(); port_speed = v; return 0; }
 
+static int link_error(void) {
+    if (!connected) return DLL_NOT_CONNECTED;
+    return strcmp(port, "0") && port_speed != printer_speed ? DLL_TIMEOUT : 0;
+}
+
+/* A COM port opens at any speed; the printer only answers at its own (EnviarComando). */
 int Conectar(void) {
     load();
     if (connected) return DLL_ALREADY_CONNECTED;
+    if (next_speed) { printer_speed = next_speed; next_speed = 0; }
     if (strcmp(port, printer_port)) return strcmp(port, "0") ? DLL_PORT_NOT_AVAILABLE : DLL_DEVICE_NOT_FOUND;
-    if (strcmp(port, "0") && port_speed != printer_speed) return DLL_TIMEOUT;
     connected = 1;
     return 0;
 }
@@ -839,7 +845,8 @@ int ConsultarEstado(int id, int *estado) {
 int EnviarComando(const char *text) {
     load();
     log_line("->", text ? text : "");
-    if (!connected) { answer(0); log_line("<-", "sin conexión"); return DLL_NOT_CONNECTED; }
+    int link = link_error();
+    if (link) { answer(0); log_line("<-", "sin respuesta"); return link; }
     char *copy = dup(text ? text : ""), *f[MAX_FIELDS], *p = copy;
     int n = 0;
     f[n++] = p;
@@ -927,7 +934,7 @@ int DetenerLog(void) {
 static int dll_result(int rc) { clear_fields(); answer(rc); return rc; }
 
 int ImprimirAuditoria(int mod, const char *desde, const char *hasta) {
-    if (!connected) return DLL_NOT_CONNECTED;
+    if (link_error()) return link_error();
     return dll_result(audit(mod, atoi(desde), atoi(hasta)));
 }
 
@@ -942,7 +949,7 @@ static int is_image(const char *path) {
 }
 
 int CargarLogo(const char *path) {
-    if (!connected) return DLL_NOT_CONNECTED;
+    if (link_error()) return link_error();
     if (!path || !is_image(path)) return dll_result(RC_LOGO);
     logo_loaded = 1;
     event("Carga de logo");
@@ -950,7 +957,7 @@ int CargarLogo(const char *path) {
 }
 
 int EliminarLogo(void) {
-    if (!connected) return DLL_NOT_CONNECTED;
+    if (link_error()) return link_error();
     logo_loaded = 0;
     event("Eliminación de logo");
     return dll_result(0);
