@@ -105,9 +105,15 @@ Partial Public Class Main
     End Sub
 
     Private Sub VerRegistroDeComunicaciónLOGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerRegistroDeComunicaciónLOGToolStripMenuItem.Click
+        Dim log As String = IO.Path.Combine(SatfMyDocumentsDirecotry, CommunicationLogFile)
         Try
-            ' The system opens the text file with its own program for text files.
-            Process.Start(IO.Path.Combine(SatfMyDocumentsDirecotry, CommunicationLogFile))
+            ' The system opens the text file with its own program for text files; under Mono that
+            ' is the desktop's opener.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start(New ProcessStartInfo("xdg-open", """" & log & """") With {.UseShellExecute = False})
+            Else
+                Process.Start(log)
+            End If
         Catch ex As Exception
             Using New Centered_MessageBox(Me)
                 MessageBox.Show(ex.Message, "Registro de comunicación")

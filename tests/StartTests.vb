@@ -49,10 +49,9 @@ Public Class StartTests
     End Function
 
     <Fact>
-    Public Sub WindowStartsOnPrincipalWithEveryTabTitled()
+    Public Sub EveryTabIsTitled()
         Dim titles As String() = Ui.Run(Function(w) w.TabControl1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text).ToArray())
         Assert.Equal(11, titles.Length)
         Assert.DoesNotContain(titles, Function(t) t.Trim() = "")
-        Assert.Equal("Puerto: USB", Ui.Run(Function(w) w.txtPortSelected.Text))
     End Sub
 End Class

@@ -15,6 +15,9 @@ Public Module Ui
     ''' <summary>Runs once on the next dialog that is not a message box, which it must close.</summary>
     Public OnDialog As Action(Of Form)
 
+    Public Const PrinterSpeed As String = "19200"
+    Public ReadOnly StatusHistory As New List(Of String)
+    Public ReadOnly Opened As String = IO.Path.Combine(IO.Path.GetTempPath(), "satf-opened-" & Process.GetCurrentProcess().Id & ".txt")
     Private ReadOnly started As New ManualResetEvent(False)
     Private window As SATF.Main
 
@@ -22,6 +25,9 @@ Public Module Ui
     Private Sub Start()
         If window IsNot Nothing Then Return
         Environment.SetEnvironmentVariable("EPSON_STANDIN_PAPER", Paper)
+        ' The printer hangs on a COM port, so that the port and speed jobs have something to find.
+        Environment.SetEnvironmentVariable("EPSON_STANDIN_PORT", "3")
+        Environment.SetEnvironmentVariable("EPSON_STANDIN_SPEED", PrinterSpeed)
         Dim thread As New Thread(
             Sub()
                 Dim timer As New Windows.Forms.Timer With {.Interval = 50}
@@ -42,6 +48,15 @@ Public Module Ui
                                                                                      open.Dispose()
                                                                                  Next
                                                                              End Sub)
+        ' What the status bar showed, in order, as the user saw it go by.
+        Run(Sub(w) AddHandler w.txtStatus.TextChanged, Sub() StatusHistory.Add(w.txtStatus.Text))
+        ' The system's program for files is a script that notes what it was asked to open.
+        Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "satf-bin-" & Process.GetCurrentProcess().Id)
+        IO.Directory.CreateDirectory(bin)
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Opened & """" & vbLf)
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
+        UsePort("COM3", PrinterSpeed)
     End Sub
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
@@ -54,7 +69,9 @@ Public Module Ui
             ElseIf OnDialog IsNot Nothing Then
                 Dim handler As Action(Of Form) = OnDialog
                 OnDialog = Nothing
-                handler(dialog)
+                ' Posted, not run in the tick: Mono fires no tick while one runs, and the dialog may
+                ' open message boxes of its own.
+                window.BeginInvoke(handler, dialog)
             End If
         Next
     End Sub
@@ -75,6 +92,30 @@ Public Module Ui
         Run(Sub(w)
                 w.TabControl1.SelectedTab = tab(w)
                 button(w).PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>Configuración > Impresora Fiscal: port and speed, Aceptar.</summary>
+    Public Sub UsePort(port As String, speed As String)
+        OnDialog = Sub(dialog)
+                       Dim config As SATF.Config = CType(dialog, SATF.Config)
+                       config.cmbCommPort.Text = port
+                       config.cmbBaudRate.SelectedItem = speed
+                       config.btnAceptar.PerformClick()
+                   End Sub
+        Run(Sub(w) w.ConfigFPToolStripMenuItem.PerformClick())
+    End Sub
+
+    ''' <summary>What the printer printed since mark, the paper's length before a job.</summary>
+    Public Function PaperSince(mark As Integer) As String
+        Return PaperText().Substring(mark)
+    End Function
+
+    ''' <summary>A key pressed in the window, dispatched as the window's own command keys are.</summary>
+    Public Sub Key(keys As Keys)
+        Run(Sub(w)
+                Dim message As Message = Message.Create(w.Handle, &H100, CType(keys And Keys.KeyCode, IntPtr), IntPtr.Zero)
+                GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, New Object() {message, keys})
             End Sub)
     End Sub
 
