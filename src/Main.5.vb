@@ -714,6 +714,47 @@ Partial Public Class Main
         DesconectarPuerto()
     End Sub
 
+    ''' <summary>
+    ''' Enables the controls that btnGetPref and btnSetPref read or write for the chosen document
+    ''' type (every one for "Todo (sólo enviar)") and disables the rest.
+    ''' </summary>
+    Private Sub ComboBoxTipoComprobante_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxTipoComprobante.SelectedIndexChanged
+        Dim ticket As Control() = {CheckBoxImprimirTotalPagadoVuelto, CheckBoxSepararEncabezadoYColas, CheckBoxImprimirConsumidorFinal,
+                                   CheckBoxImprimirDomicilioComercial, CheckBoxImprimirNombreFantasia, CheckBoxImprimirIngresosBrutos,
+                                   CheckBoxImprimirLogoUsuario, CheckBoxRealizarPagoAutomatico, CheckBoxSepararMontoTotal,
+                                   CheckBoxImprimirCantidadesUnitarias, CheckBoxImprimirQR, TextBoxDescripcionPagoAutomatico,
+                                   ComboBoxCodigoPagoAutomatico}
+        Dim invoice As Control() = {CheckBoxImprimirTotalPagadoVuelto, CheckBoxSepararEncabezadoYColas, CheckBoxImprimirDomicilioComercial,
+                                    CheckBoxImprimirNombreFantasia, CheckBoxImprimirIngresosBrutos, CheckBoxImprimirLogoUsuario,
+                                    CheckBoxRealizarPagoAutomatico, CheckBoxSepararMontoTotal, CheckBoxImprimirQR,
+                                    TextBoxDescripcionPagoAutomatico, ComboBoxCodigoPagoAutomatico}
+        Dim credit_note As Control() = {CheckBoxSepararEncabezadoYColas, CheckBoxImprimirDomicilioComercial, CheckBoxImprimirNombreFantasia,
+                                        CheckBoxImprimirIngresosBrutos, CheckBoxImprimirLogoUsuario, CheckBoxSepararMontoTotal, CheckBoxImprimirQR}
+        Dim dnf As Control() = {CheckBoxImprimirRazonSocial, CheckBoxImprimirPuntoVenta, CheckBoxImprimirNombreFantasia,
+                                CheckBoxImprimirIngresosBrutos, CheckBoxImprimirInicioActividades, CheckBoxImprimirLogoUsuario,
+                                CheckBoxImprimirDomicilioComercial, CheckBoxImprimirDatosFiscales}
+        Dim dnfh As Control() = {CheckBoxImprimirDetallePagos, CheckBoxSepararEncabezadoYColas, CheckBoxImprimirNombreFantasia,
+                                 CheckBoxImprimirLogoUsuario, CheckBoxSepararMontoTotal, CheckBoxImprimirQR}
+        Dim chosen As Control()
+        Select Case ComboBoxTipoComprobante.Text
+            Case "Tique/Tique Nota de crédito"
+                chosen = ticket
+            Case "Tique Factura/Nota de débito"
+                chosen = invoice
+            Case "Nota de crédito"
+                chosen = credit_note
+            Case "DNFH genérico/uso interno"
+                chosen = dnf
+            Case "DNFHs"
+                chosen = dnfh
+            Case Else
+                chosen = ticket.Union(dnf).Union(dnfh).ToArray()
+        End Select
+        For Each option_control As Control In ticket.Union(dnf).Union(dnfh)
+            option_control.Enabled = chosen.Contains(option_control)
+        Next
+    End Sub
+
     Private Sub limpiarPreferencias()
         For Each check As CheckBox In New CheckBox() {CheckBoxSepararMontoTotal, CheckBoxImprimirCantidadesUnitarias,
                                                       CheckBoxRealizaCorteInteligente, CheckBoxImprimirTotalPagadoVuelto,
@@ -727,6 +768,145 @@ Partial Public Class Main
             check.Checked = False
         Next
         TextBoxDescripcionPagoAutomatico.Text = ""
+    End Sub
+
+#End Region
+#Region " Líneas de establecimiento "
+
+    Private Sub btnGetShopInfo_Click(sender As Object, e As EventArgs) Handles btnGetShopInfo.Click
+        ' Shop lines 1-3 are the fantasy name, 4-6 the commercial address, 7 the IIBB line and 8 the
+        ' start of activities as dd/MM/yyyy.
+        txtFantasyName.Text = String.Join(Environment.NewLine, {FiscalPrinter.GetShopLine(1), FiscalPrinter.GetShopLine(2), FiscalPrinter.GetShopLine(3)})
+        txtComercialAddress.Text = String.Join(Environment.NewLine, {FiscalPrinter.GetShopLine(4), FiscalPrinter.GetShopLine(5), FiscalPrinter.GetShopLine(6)})
+        txtIIBBLine.Text = FiscalPrinter.GetShopLine(7)
+        Dim start_date As Date
+        If Date.TryParseExact(FiscalPrinter.GetShopLine(8), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, start_date) Then
+            txtStartDate.Value = start_date
+        End If
+
+        ' -1 means no responsibility configured yet; the combo is then left as it is.
+        Dim vat_type As Integer = FiscalPrinter.GetVATType()
+        If vat_type <> -1 Then
+            cmbVATStatus.SelectedIndex = vat_type
+        End If
+        TxtTasaIva.Text = FiscalPrinter.GetStdVAT()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    ''' <summary>
+    ''' Sends shop lines 1 to 8 while ReturnCode is 0; SetShopLine skips the unchanged ones.
+    ''' </summary>
+    Private Sub SendShopLines()
+        Dim fantasy As String() = txtFantasyName.Lines
+        Dim address As String() = txtComercialAddress.Lines
+        ReDim Preserve fantasy(2)
+        ReDim Preserve address(2)
+        Dim lines As String() = {fantasy(0), fantasy(1), fantasy(2), address(0), address(1), address(2),
+                                 txtIIBBLine.Text, txtStartDate.Value.ToString("dd/MM/yyyy")}
+        FiscalPrinter.GetStatus()
+        For i As Integer = 0 To lines.GetUpperBound(0)
+            If FiscalPrinter.ReturnCode = 0 Then
+                FiscalPrinter.SetShopLine(i + 1, lines(i))
+            End If
+        Next
+    End Sub
+
+    Private Sub btnSetShopLines_Click(sender As Object, e As EventArgs) Handles btnSetShopLines.Click
+        SendShopLines()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSetVatStatus_Click(sender As Object, e As EventArgs) Handles btnSetVatStatus.Click
+        FiscalPrinter.SetVATType(cmbVATStatus.SelectedIndex)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSetStdVAT_Click(sender As Object, e As EventArgs) Handles btnSetStdVAT.Click
+        FiscalPrinter.SetStdVAT(TxtTasaIva.Text)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSetShopInfo_Click(sender As Object, e As EventArgs) Handles btnSetShopInfo.Click
+        ' Lines, responsibility and rate, each only while the step before succeeded.
+        SendShopLines()
+        If FiscalPrinter.ReturnCode = 0 Then
+            FiscalPrinter.SetVATType(cmbVATStatus.SelectedIndex)
+        End If
+        If FiscalPrinter.ReturnCode = 0 Then
+            FiscalPrinter.SetStdVAT(TxtTasaIva.Text)
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+#End Region
+#Region " Logo/impresora "
+
+    Private Sub logoBrowse_Click(sender As Object, e As EventArgs) Handles logoBrowse.Click
+        Using dialog As New OpenFileDialog With {.Title = "Seleccionar logo",
+                                                 .InitialDirectory = SatfMyDocumentsDirecotryLogos,
+                                                 .Filter = "Imágenes (*.bmp;*.png;*.jpg)|*.bmp;*.png;*.jpg;*.jpeg|Todos los archivos (*.*)|*.*"}
+            If dialog.ShowDialog() = DialogResult.OK Then
+                logoPath.Text = dialog.FileName
+                logoPicture.ImageLocation = dialog.FileName
+            End If
+        End Using
+    End Sub
+
+    Private Sub logoButtonLoad_Click(sender As Object, e As EventArgs) Handles logoButtonLoad.Click
+        FiscalPrinter.LogoLoad(logoPath.Text)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub logoButtonErase_Click(sender As Object, e As EventArgs) Handles logoButtonErase.Click
+        FiscalPrinter.LogoDelete()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub printerCutPaper_Click(sender As Object, e As EventArgs) Handles printerCutPaper.Click
+        FiscalPrinter.CutPaper()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub printerLineFeed_Click(sender As Object, e As EventArgs) Handles printerLineFeed.Click
+        Const LinesToFeed As Integer = 3
+        FiscalPrinter.LineFeed(LinesToFeed)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub printerOpenCashDrawer_Click(sender As Object, e As EventArgs) Handles printerOpenCashDrawer.Click
+        ' Extension 0: the drawer on the first connector.
+        FiscalPrinter.OpenCashDrawer(0)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
     End Sub
 
 #End Region

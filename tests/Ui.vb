@@ -33,7 +33,7 @@ Public Module Ui
                 Dim timer As New Windows.Forms.Timer With {.Interval = 50}
                 AddHandler timer.Tick, AddressOf AnswerDialogs
                 timer.Start()
-                window = New SATF.Main()
+                window = SATF.My.MyProject.Forms.Main
                 window.Show()
                 started.Set()
                 Application.Run()
@@ -118,6 +118,26 @@ Public Module Ui
                 GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, New Object() {message, keys})
             End Sub)
     End Sub
+
+    ''' <summary>Answers the next file dialog: types the path as its file name and accepts it.</summary>
+    Public Sub ChooseFile(path As String)
+        OnDialog = Sub(dialog)
+                       Dim all As New List(Of Control)
+                       Dim walk As Action(Of Control) = Sub(c)
+                                                            all.Add(c)
+                                                            For Each child As Control In c.Controls
+                                                                walk(child)
+                                                            Next
+                                                        End Sub
+                       walk(dialog)
+                       FileDialogFolder = all.OfType(Of ComboBox).First(Function(c) c.GetType().Name = "DirComboBox").Text
+                       all.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                       all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                   End Sub
+    End Sub
+
+    ''' <summary>The folder the last file dialog started in.</summary>
+    Public FileDialogFolder As String
 
     Public Function PaperText() As String
         Return If(IO.File.Exists(Paper), IO.File.ReadAllText(Paper), "")

@@ -282,8 +282,8 @@ static int item(int kind, char **f) {
     long amount = qty * price / 10000;
     for (int i = 0; i < 4; i++)
         if (f[i][0]) append(&doc_text, "%s\n", f[i]);
-    append(&doc_text, "%-20s %ld.%04ld x %ld.%02ld  IVA %.2s,%.2s%%\n%40s\n", f[4], qty / 10000, qty % 10000,
-           price / 100, price % 100, f[7], f[7] + 2, "");
+    append(&doc_text, "%-20s %ld.%04ld x %ld.%02ld  IVA %.2s,%.2s%%\n", f[4], qty / 10000, qty % 10000,
+           price / 100, price % 100, f[7], f[7] + 2);
     append(&doc_text, "%30s %ld.%02ld\n", "", amount / 100, amount % 100);
     doc_items++;
     doc_total += amount;
@@ -788,7 +788,9 @@ static int run(int cmd, int ext, char **f, int nf) {
     }
     case 0x0A09: case 0x0B09: case 0x0D09: case 0x0E09: case 0x1009: {
         int s = pref_slot(cmd);
-        for (int bit = 0; bit < 17; bit++) field(prefs[s][0] >> bit & 1 ? "S" : "N");
+        /* fields 1 to 14 are bits 0 to 13; the QR code, bit 14, is field 17 */
+        for (int bit = 0; bit < 14; bit++) field(prefs[s][0] >> bit & 1 ? "S" : "N");
+        field("N"); field("N"); field(prefs[s][0] >> 14 & 1 ? "S" : "N");
         field("%s", pref_text[s]);
         field("%s", pref_code[s][0] ? pref_code[s] : "8");
         return 0;
