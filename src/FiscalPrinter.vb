@@ -4276,16 +4276,16 @@ Module FiscalPrinter
     cert_status = "{\rtf1\ansi{\colortbl;\red0\green0\blue139;\red255\green215\blue0;\red226\green18\blue29;}"
     cert_status = cert_status & " \par"
     cert_status = cert_status & " \cf1 Certificado AFIP:\cf    " & "\" & certificado_afip_valido_color & " " & certificado_afip_valido_str & "\cf \par"
-    cert_status = cert_status & " \cf1            desde:\cf    " & "\" & certificado_afip_desde_str & "\cf \par"
-    cert_status = cert_status & " \cf1            hasta:\cf    " & "\" & certificado_afip_hasta_str & "\cf \par"
+    cert_status = cert_status & " \cf1            desde:\cf    " & certificado_afip_desde_str & "\cf \par"
+    cert_status = cert_status & " \cf1            hasta:\cf    " & certificado_afip_hasta_str & "\cf \par"
     cert_status = cert_status & " \cf1                  \cf    " & "\" & certificado_afip_fuera_de_vigencia_color & " " & certificado_afip_fuera_de_vigencia_str & "\cf" & " \par"
 
     cert_status = cert_status & " \par"
     cert_status = cert_status & " \par"
 
     cert_status = cert_status & " \cf1 Certificado C.F.:\cf    " & "\" & certificado_cf_valido_color & " " & certificado_cf_valido_str & "\cf \par"
-    cert_status = cert_status & " \cf1            desde:\cf    " & "\" & certificado_cf_desde_str & "\cf \par"
-    cert_status = cert_status & " \cf1            hasta:\cf    " & "\" & certificado_cf_hasta_str & "\cf \par"
+    cert_status = cert_status & " \cf1            desde:\cf    " & certificado_cf_desde_str & "\cf \par"
+    cert_status = cert_status & " \cf1            hasta:\cf    " & certificado_cf_hasta_str & "\cf \par"
     cert_status = cert_status & " \cf1                  \cf    " & "\" & certificado_cf_fuera_de_vigencia_color & " " & certificado_cf_fuera_de_vigencia_str & "\cf" & " \par"
     cert_status = cert_status & " \par}"
     Return

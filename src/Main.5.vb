@@ -64,6 +64,43 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
+    ''' Writes text to a file chosen in a SaveFileDialog that starts in the SATF documents folder.
+    ''' </summary>
+    Private Sub SaveTextAs(ByVal title As String, ByVal file_name As String, ByVal text As String)
+        Using dialog As New SaveFileDialog With {.Title = title,
+                                                 .InitialDirectory = SatfMyDocumentsDirecotry,
+                                                 .Filter = "Archivo de texto (*.txt)|*.txt|Todos los archivos (*.*)|*.*",
+                                                 .FileName = file_name,
+                                                 .RestoreDirectory = True}
+            If dialog.ShowDialog() = DialogResult.OK AndAlso dialog.FileName <> "" Then
+                IO.File.WriteAllText(dialog.FileName, text)
+            End If
+        End Using
+    End Sub
+
+    Private Sub btnSaveSAF_SBF_Click(sender As Object, e As EventArgs) Handles btnSaveSAF_SBF.Click
+        SaveTextAs("Guardar SAF/SBF", "SAF_SBF " & MachineSerialNumber & ".txt", txtSAF.Text)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        ' Imprimir reporte de serialización.
+        FiscalPrinter.ReportSerialization()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' Imprimir reporte de fiscalización.
+        FiscalPrinter.PrintFiscalizeReport()
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    ''' <summary>
     ''' Shows the hidden txtSAF in the visible box, selected, its decoded content on the
     ''' "Contenido" page and the serial number, and goes back to the "Original" page.
     ''' </summary>
@@ -405,6 +442,25 @@ Partial Public Class Main
 
     Private Sub btnPasteCAF_Click(sender As Object, e As EventArgs) Handles btnPasteCAF.Click
         PasteCAF()
+    End Sub
+
+    Private Sub btnCopyCAF_Click(sender As Object, e As EventArgs) Handles btnCopyCAF.Click
+        CopyCAF()
+    End Sub
+
+    Private Sub btnSaveCAF_Click(sender As Object, e As EventArgs) Handles btnSaveCAF.Click
+        SaveTextAs("Guardar CAF", "CAF " & MachineSerialNumber & ".txt", txtCAF.Text)
+    End Sub
+
+    Private Sub btnLoadCAF_Click(sender As Object, e As EventArgs) Handles btnLoadCAF.Click
+        Using dialog As New OpenFileDialog With {.Title = "Cargar CAF",
+                                                 .InitialDirectory = SatfMyDocumentsDirecotry,
+                                                 .Filter = "Archivo de texto (*.txt)|*.txt|Todos los archivos (*.*)|*.*"}
+            If dialog.ShowDialog() = DialogResult.OK Then
+                txtCAF.Text = IO.File.ReadAllText(dialog.FileName)
+                VisualEffect_Select_CAF()
+            End If
+        End Using
     End Sub
 
     Private Sub CopyCAF()
@@ -907,6 +963,51 @@ Partial Public Class Main
         RefreshFPStatus(False, False, False, False)
 
         DesconectarPuerto()
+    End Sub
+
+#End Region
+#Region " Certificados "
+
+    Private Sub btnGetCertificates_Click(sender As Object, e As EventArgs) Handles btnGetCertificates.Click
+        Dim status As String = ""
+        Dim info As String = ""
+        FiscalPrinter.GetCertificates(certificatesType.SelectedIndex, status, info)
+        certificates_status_description.Rtf = status
+        certificates_description.Text = info
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnSaveCertificates_Click(sender As Object, e As EventArgs) Handles btnSaveCertificates.Click
+        SaveTextAs("Guardar certificado", certificatesType.Text & ".txt", certificates_description.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Asks for a certificate file and loads it into the printer as the given type; "Usar
+    ''' explorer básico" shows the plain dialog.
+    ''' </summary>
+    Private Sub LoadCertificate(ByVal title As String, ByVal cert_type As String)
+        Using dialog As New OpenFileDialog With {.Title = title,
+                                                 .InitialDirectory = SatfMyDocumentsDirecotry,
+                                                 .Filter = "Certificados (*.crt;*.pem;*.cer)|*.crt;*.pem;*.cer|Todos los archivos (*.*)|*.*",
+                                                 .AutoUpgradeEnabled = Not chkRenovationBasicBrowser.Checked}
+            If dialog.ShowDialog() <> DialogResult.OK Then Exit Sub
+            FiscalPrinter.RenovarCertCF(dialog.FileName, cert_type)
+        End Using
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub btnRenovationCert_Click(sender As Object, e As EventArgs) Handles btnRenovationCert.Click
+        LoadCertificate("Renovar certificado", "cf")
+    End Sub
+
+    Private Sub btnUploadCertSSL_Click(sender As Object, e As EventArgs) Handles btnUploadCertSSL.Click
+        LoadCertificate("Cargar certificado SSL de usuario", "ssl_comm")
     End Sub
 
 #End Region

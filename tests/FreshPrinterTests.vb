@@ -11,4 +11,12 @@ Public Class FreshPrinterTests
         Assert.Contains(Ui.StatusHistory, Function(s) s.Contains("Rango de auditoría solicitado sin datos"))
         Assert.DoesNotContain("AUDITORIA", Ui.PaperSince(mark))
     End Sub
+
+    <Fact>
+    Public Sub Step2_EnviarCafWithNoVatResponsibilityIsRefused()
+        Ui.Run(Sub(w) w.txtCAF.Text = AltaBajaTests.Caf(AltaBajaTests.Serial))
+        Ui.Click(Function(w) w.TabPage5, Function(w) w.btnSendCAF)
+        Assert.Equal("Falta configurar la responsabilidad frente al IVA", Ui.Status())
+        Assert.Equal("Modo Entrenamiento", Ui.Run(Function(w) w.lblModo.Text))
+    End Sub
 End Class

@@ -154,9 +154,10 @@ static void load(void) {
     if ((v = getenv("EPSON_STANDIN_PAPER")) && *v) snprintf(paper_path, sizeof paper_path, "%s", v);
     strcpy(afip_from, "010125");
     strcpy(afip_to, "010130");
-    ddmmyy_plus_years(cf_from, 0);
-    ddmmyy_plus_years(cf_to, 2);
-    cf_text = dup("-----BEGIN CERTIFICATE-----\nCF " "X9A0000001\n-----END CERTIFICATE-----\n");
+    /* the controller's (CF) certificate of a printer fresh from the box has expired: renew it */
+    strcpy(cf_from, "010122");
+    strcpy(cf_to, "010124");
+    cf_text = dup("-----BEGIN CERTIFICATE-----\nCF X9A0000001 2022\n-----END CERTIFICATE-----\n");
 }
 
 static void paper(const char *text) {
@@ -193,8 +194,23 @@ static void field(const char *fmt, ...) {
 
 static void big_field(const char *s) { if (field_count < MAX_FIELDS) fields[field_count++] = dup(s); }
 
+static time_t ddmmyy_time(const char *d) {
+    struct tm tm = {0};
+    if (sscanf(d, "%2d%2d%2d", &tm.tm_mday, &tm.tm_mon, &tm.tm_year) != 3) return 0;
+    tm.tm_mon -= 1;
+    tm.tm_year += 100;
+    tm.tm_isdst = -1;
+    return mktime(&tm);
+}
+
+/* a certificate is valid from its first day to the end of its last */
+static int in_force(const char *from, const char *to) {
+    time_t t = now();
+    return ddmmyy_time(from) <= t && t < ddmmyy_time(to) + 86400;
+}
+
 static int fiscal_status(void) {
-    int certs_bad = strcmp(cf_to, "") == 0;
+    int certs_bad = !in_force(cf_from, cf_to) || !in_force(afip_from, afip_to);
     return (mode << 14) | (certs_bad << 13) | (tech_mode << 12) | (day_open << 7) | (doc_kind & 0xF);
 }
 
@@ -468,8 +484,8 @@ static int run(int cmd, int ext, char **f, int nf) {
         field("%d", z_capacity - z_count);
         return 0;
     case 0x0240:
-        field(strcmp(afip_from, "") ? "S" : "N"); field("%s", afip_from); field("%s", afip_to);
-        field(cf_text ? "S" : "N"); field("%s", cf_from); field("%s", cf_to);
+        field(in_force(afip_from, afip_to) ? "S" : "N"); field("%s", afip_from); field("%s", afip_to);
+        field(in_force(cf_from, cf_to) ? "S" : "N"); field("%s", cf_from); field("%s", cf_to);
         return 0;
     case 0x0250: block_start(0x251, events); return 0;
     case 0x0251: return block_next(0x251) ? RC_EVENTS_SEQ : 0;
@@ -621,7 +637,7 @@ static int run(int cmd, int ext, char **f, int nf) {
         if (ext & 1) {
             snprintf(buf, sizeof buf, "Razón social: %s\nCUIT: %s\nPunto de venta: %s\nResponsabilidad IVA: %s\nTasa IVA: %s\nFecha de fiscalización: %s\n",
                      fiscal_name, cuit, pos, vat_letter, vat_rate, fiscalization_date);
-            report(mode == 3 ? "REPORTE DE FISCALIZACION" : "DATOS FISCALES", buf);
+            report("REPORTE DE FISCALIZACION", buf);
         }
         field("%s", fiscal_name); field("%s", cuit); field("%s", pos); field("%s", vat_letter);
         field("%s", vat_sub); field("%s", vat_rate); field("%s", fiscalization_date);
