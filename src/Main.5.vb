@@ -1011,4 +1011,249 @@ Partial Public Class Main
     End Sub
 
 #End Region
+#Region " Reimpresión "
+
+    Private Sub voucher_number_more_Click(sender As Object, e As EventArgs) Handles voucher_number_more.Click
+        voucherNumber.Text = (Val(voucherNumber.Text) + 1).ToString()
+    End Sub
+
+    Private Sub voucher_number_less_Click(sender As Object, e As EventArgs) Handles voucher_number_less.Click
+        voucherNumber.Text = Math.Max(1, Val(voucherNumber.Text) - 1).ToString()
+    End Sub
+
+    ''' <summary>
+    ''' The stored copy of the chosen document; reprint True also prints it again.
+    ''' </summary>
+    Private Sub VoucherReprint(ByVal reprint As Boolean)
+        ' The AFIP code is the first three characters of the type, as in "081 - Tique Factura A".
+        voucherDescription.Text = FiscalPrinter.Reprint(reprint, CInt(voucherType.Text.Substring(0, 3)), CInt(Val(voucherNumber.Text)))
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub voucherBtnDownload_Click(sender As Object, e As EventArgs) Handles voucherBtnDownload.Click
+        VoucherReprint(False)
+    End Sub
+
+    Private Sub voucherBtnPrint_Click(sender As Object, e As EventArgs) Handles voucherBtnPrint.Click
+        VoucherReprint(True)
+    End Sub
+
+    Private Sub voucherBtnDescriptionSave_Click(sender As Object, e As EventArgs) Handles voucherBtnDescriptionSave.Click
+        SaveTextAs("Guardar comprobante", voucherType.Text.Substring(0, 3) & "-" & voucherNumber.Text & ".txt", voucherDescription.Text)
+    End Sub
+
+#End Region
+#Region " Comunicación "
+
+    Private Sub ethernet_get_config_Click(sender As Object, e As EventArgs) Handles ethernet_get_config.Click
+        Dim dhcp As Boolean = ethernet_DHCP.Checked
+        Dim ip As String = ethernet_ip.Text
+        Dim mask As String = ethernet_mask.Text
+        Dim gateway As String = ethernet_gateway.Text
+        If FiscalPrinter.GetEthernetInfo(dhcp, ip, mask, gateway) Then
+            ethernet_DHCP.Checked = dhcp
+            ethernet_ip.Text = ip
+            ethernet_mask.Text = mask
+            ethernet_gateway.Text = gateway
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub ethernet_send_config_Click(sender As Object, e As EventArgs) Handles ethernet_send_config.Click
+        FiscalPrinter.SetEthernetInfo(ethernet_DHCP.Checked, ethernet_ip.Text, ethernet_mask.Text, ethernet_gateway.Text)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub BrowserNavigate(ByVal url As String)
+        ethernet_ip_web_browser_last_url = url
+        ethernet_url.Text = url
+        ethernet_ip_web_browser.Navigate(url)
+    End Sub
+
+    Private Sub ethernet_check_conexion_Click(sender As Object, e As EventArgs) Handles ethernet_check_conexion.Click
+        BrowserNavigate("http://" & ethernet_ip.Text)
+    End Sub
+
+    Private Sub ethernet_navigation_stop_Click(sender As Object, e As EventArgs) Handles ethernet_navigation_stop.Click
+        ethernet_ip_web_browser.Stop()
+    End Sub
+
+    Private Sub manager_web_check_Click(sender As Object, e As EventArgs) Handles manager_web_check.Click
+        BrowserNavigate(manager_web_url.Text)
+    End Sub
+
+    Private Sub PIDusb_send_config_Click(sender As Object, e As EventArgs) Handles PIDusb_send_config.Click
+        FiscalPrinter.SetPIDusb(ComboBoxPIDusb.Text)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+#End Region
+#Region " Descargas "
+
+    Private Sub download_browse_file_Click(sender As Object, e As EventArgs) Handles download_browse_file.Click
+        Using dialog As New FolderBrowserDialog With {.Description = "Directorio de descarga", .SelectedPath = download_directory.Text}
+            If dialog.ShowDialog() = DialogResult.OK Then
+                download_directory.Text = dialog.SelectedPath
+            End If
+        End Using
+    End Sub
+
+    Private Sub download_btn_download_Click(sender As Object, e As EventArgs) Handles download_btn_download.Click
+        Dim by_z As Boolean = Not download_by_date.Checked
+        Dim ini As Integer
+        Dim fin As Integer
+        If by_z Then
+            ini = CInt(Val(download_z_ini.Text))
+            fin = CInt(Val(download_z_end.Text))
+        Else
+            ' Dates travel as ddMMyy numbers.
+            ini = CInt(download_date_ini.Value.ToString("ddMMyy"))
+            fin = CInt(download_date_end.Value.ToString("ddMMyy"))
+        End If
+
+        If download_to_pendrive.Checked Then
+            FiscalPrinter.DescargarPendrive(by_z, ini, fin)
+        Else
+            FiscalPrinter.Descargar(ini, fin, download_directory.Text)
+            If FiscalPrinter.GetEnviarComandoMsgSuccess() Then
+                ' What was downloaded can now be confirmed, up to its last Z.
+                Dim hasta_fecha As String = ""
+                Dim hasta_z As String = ""
+                If FiscalPrinter.ConsultarRangoDescargasSinConfirmar(hasta_fecha, hasta_z) Then
+                    donwload_confirmation.Text = hasta_z
+                End If
+                download_btn_download_confirmation.Enabled = True
+            End If
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub download_btn_download_confirmation_Click(sender As Object, e As EventArgs) Handles download_btn_download_confirmation.Click
+        If download_by_confirmation_date.Checked Then
+            FiscalPrinter.ConfirmarDescargaHechaHasta(donwload_confirmation_date.Value.ToString("ddMMyy"))
+        Else
+            FiscalPrinter.ConfirmarDescargaHechaHasta(donwload_confirmation.Text.Trim)
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub download_btn_week_pending_Click(sender As Object, e As EventArgs) Handles download_btn_week_pending.Click
+        Dim pending As String = FiscalPrinter.ConsultarFechaDeLaPrimerJornadaPendiente()
+        download_description.Text = "Primera jornada pendiente de descarga: " & FiscalPrinter._convertddmmyy_to_date_string(pending)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub download_btn_download_week_pending_Click(sender As Object, e As EventArgs) Handles download_btn_download_week_pending.Click
+        FiscalPrinter.DescargarElPrimerPeriodoPendiente(download_directory.Text)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub download_btn_info_Click(sender As Object, e As EventArgs) Handles download_btn_info.Click
+        Dim z_numbers As List(Of String) = Nothing
+        Dim z_dates As List(Of String) = Nothing
+        Dim size As String = ""
+        Dim available As String = ""
+        Dim free_entries As String = ""
+        If FiscalPrinter.ConsultarInfoMemTransacciones(z_numbers, z_dates, size, available, free_entries) Then
+            Dim info As New System.Text.StringBuilder()
+            info.AppendLine("Memoria de transacciones")
+            info.AppendLine("Tamaño: " & size)
+            info.AppendLine("Disponible: " & available)
+            info.AppendLine("Entradas libres: " & free_entries)
+            info.AppendLine()
+            info.AppendLine("Últimos Cierres Z:")
+            For i As Integer = 0 To z_numbers.Count - 1
+                If Val(z_numbers(i)) > 0 Then
+                    info.AppendLine("  Z " & z_numbers(i) & "  " & If(i < z_dates.Count, FiscalPrinter._convertddmmyy_to_date_string(z_dates(i)), ""))
+                End If
+            Next
+            download_description.Text = info.ToString()
+        End If
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub download_tab_control_Selected(sender As Object, e As TabControlEventArgs) Handles download_tab_control.Selected
+        If e.TabPage Is TabPage14 Then
+            download_file_list.Items.Clear()
+            If IO.Directory.Exists(download_directory.Text) Then
+                For Each file As String In IO.Directory.GetFiles(download_directory.Text).OrderBy(Function(f) f)
+                    download_file_list.Items.Add(IO.Path.GetFileName(file))
+                Next
+            End If
+        End If
+    End Sub
+
+    Private Sub download_file_list_SelectedIndexChanged(sender As Object, e As EventArgs) Handles download_file_list.SelectedIndexChanged
+        If download_file_list.SelectedItem IsNot Nothing Then
+            download_description.Text = IO.File.ReadAllText(IO.Path.Combine(download_directory.Text, download_file_list.SelectedItem.ToString()))
+        End If
+    End Sub
+
+    Private Sub download_save_Click(sender As Object, e As EventArgs) Handles download_save.Click
+        SaveTextAs("Guardar", "descarga.txt", download_description.Text)
+    End Sub
+
+#End Region
+#Region " Pendrive "
+
+    Private Sub pendrive_auto_button_get_Click(sender As Object, e As EventArgs) Handles pendrive_auto_button_get.Click
+        pendrive_auto_status.SelectedIndex = If(FiscalPrinter.PendriveIsSet(), 1, 0)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub pendrive_auto_button_set_Click(sender As Object, e As EventArgs) Handles pendrive_auto_button_set.Click
+        FiscalPrinter.PendriveSet(pendrive_auto_status.SelectedIndex.ToString())
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+    Private Sub pendrive_ranges_button_search_Click(sender As Object, e As EventArgs) Handles pendrive_ranges_button_search.Click
+        Using dialog As New OpenFileDialog With {.Title = "Archivo de períodos", .InitialDirectory = SatfMyDocumentsDirecotry}
+            If dialog.ShowDialog() = DialogResult.OK Then
+                pendrive_ranges_path.Text = dialog.FileName
+            End If
+        End Using
+    End Sub
+
+    Private Sub pendrive_ranges_button_load_Click(sender As Object, e As EventArgs) Handles pendrive_ranges_button_load.Click
+        FiscalPrinter.CargarPendrivePeriodos(pendrive_ranges_path.Text)
+
+        RefreshFPStatus(False, False, False, False)
+
+        DesconectarPuerto()
+    End Sub
+
+#End Region
 End Class

@@ -153,8 +153,8 @@ Public Class PrincipalTests
 
     <Fact>
     Public Sub AfipCommunicationMenuShowsTheCommunicationTab()
-        ' The designer leaves the menu item disabled, so its handler is called as its Click would.
-        Ui.Run(Sub(w) GetType(SATF.Main).GetMethod("ConfigAfipCommunication_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {w.ConfigAfipCommunication, EventArgs.Empty}))
+        ' The designer leaves the menu item disabled.
+        Ui.Handler("ConfigAfipCommunication_Click")
         Assert.True(Ui.Run(Function(w) w.TabControl1.SelectedTab Is w.TabPage12))
     End Sub
 

@@ -139,6 +139,11 @@ Public Module Ui
     ''' <summary>The folder the last file dialog started in.</summary>
     Public FileDialogFolder As String
 
+    ''' <summary>Calls a handler whose control the window keeps hidden or disabled, as its Click would.</summary>
+    Public Sub Handler(name As String)
+        Run(Sub(w) GetType(SATF.Main).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {Nothing, EventArgs.Empty}))
+    End Sub
+
     Public Function PaperText() As String
         Return If(IO.File.Exists(Paper), IO.File.ReadAllText(Paper), "")
     End Function

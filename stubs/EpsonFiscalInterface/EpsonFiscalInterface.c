@@ -51,6 +51,9 @@
 #define RC_LOGO 0x513
 #define RC_AUDIT_EMPTY 0x604
 #define RC_NO_MORE_DATA 0x80A
+#define RC_NOT_DOWNLOADED 0x404
+#define RC_EMPTY_PERIOD 0x807
+#define DLL_NO_FOLDER 0x2000001
 #define RC_DOC_TYPE 0x810
 #define RC_DOC_MISSING 0x812
 #define RC_DOWNLOAD_PENDING 0x817
@@ -90,7 +93,7 @@ static long x_total;
 static int prefs[0x11][2], payment_summary, intel_cut, font_b, density = 1;
 static char pref_text[0x11][256], pref_code[0x11][8];
 static int dhcp;
-static char ip[16] = "192.168.0.100", mask[16] = "255.255.255.0", gateway[16] = "192.168.0.1";
+static char ip[16] = "127.0.0.1", mask[16] = "255.0.0.0", gateway[16] = "127.0.0.1";
 static int pendrive_auto;
 static char *pendrive_file, *pendrive_new;
 static int logo_loaded;
@@ -425,6 +428,51 @@ static int is_digits(const char *s, size_t n) {
     for (size_t i = 0; i < n; i++)
         if (!isdigit((unsigned char)s[i])) return 0;
     return 1;
+}
+
+/* ---- transaction memory downloads ---- */
+static long yymmdd(const char *ddmmyy) {
+    return atol(ddmmyy + 4) * 10000 + (ddmmyy[2] - '0') * 1000 + (ddmmyy[3] - '0') * 100 + (ddmmyy[0] - '0') * 10 + (ddmmyy[1] - '0');
+}
+
+/* from and to are ddMMyy numbers, so 51226 is 05/12/26 */
+static int in_date_range(const char *date, long from, long to) {
+    char a[8], b[8];
+    snprintf(a, sizeof a, "%06ld", from);
+    snprintf(b, sizeof b, "%06ld", to);
+    return yymmdd(a) <= yymmdd(date) && yymmdd(date) <= yymmdd(b);
+}
+
+/* Writes the reports of the Z closures first..last (indexes into zs) and marks them downloaded. */
+static int write_reports(const char *path, const char *from, const char *to, int *chosen, int n) {
+    struct stat st;
+    if (!path || stat(path, &st) || !S_ISDIR(st.st_mode)) return DLL_NO_FOLDER;
+    if (!n) return RC_EMPTY_PERIOD;
+    static const char *kinds[] = {"CTD", "RTZ"};
+    for (int k = 0; k < 2; k++) {
+        char name[2048];
+        snprintf(name, sizeof name, "%s/%s_%s_%s_%s.txt", path, serial, from, to, kinds[k]);
+        FILE *out = fopen(name, "w");
+        if (!out) return DLL_NO_FOLDER;
+        fprintf(out, "%s\nImpresora fiscal TM-T900FA  Serie %s  CUIT %s  Punto de venta %s\nRango: %s a %s\n",
+                k ? "REPORTE RESUMEN DE TOTALES" : "REPORTE DE COMPROBANTES", serial, cuit, pos, from, to);
+        for (int c = 0; c < n; c++) {
+            ZClosure *z = &zs[chosen[c]];
+            int count = 0;
+            fprintf(out, "Cierre Z %04d  %.2s/%.2s/%.2s\n", z->number, z->date, z->date + 2, z->date + 4);
+            for (int d = 0; d < doc_count; d++) {
+                if (docs[d].z != z->number) continue;
+                count++;
+                if (!k) fprintf(out, "   %s Nro %s-%08d\n", kind_name(docs[d].code), pos, docs[d].number);
+            }
+            if (k) fprintf(out, "   Documentos: %d\n", count);
+            z->downloaded = 1;
+        }
+        fclose(out);
+    }
+    downloads++;
+    event("Descarga %s a %s", from, to);
+    return 0;
 }
 
 /* ---- commands ---- */
@@ -765,9 +813,16 @@ static int run(int cmd, int ext, char **f, int nf) {
         free(pendrive_file);
         pendrive_file = pendrive_new;
         pendrive_new = NULL;
-        event("Períodos de pendrive");
+        event("Períodos de pendrive (%zu bytes)", strlen(pendrive_file));
         return 0;
-    case 0x0941: case 0x0942: return 0x307;
+    case 0x0941: case 0x0942: {
+        int from = atoi(f[0]), to = atoi(f[1]), found = 0;
+        for (int i = 0; i < z_count; i++)
+            if (cmd == 0x0942 ? zs[i].number >= from && zs[i].number <= to : in_date_range(zs[i].date, from, to)) found++;
+        if (!found) return RC_EMPTY_PERIOD;
+        event("Descarga a pendrive %s-%s", f[0], f[1]);
+        return 0;
+    }
     case 0x0A01: return open_doc(1, 83);
     case 0x0A02: return item(1, f);
     case 0x0A06: return close_doc(1);
@@ -916,8 +971,9 @@ static const struct { int code; const char *text; } descriptions[] = {
     {RC_NO_MORE_DATA, "No hay más datos a descargar"},
     {RC_DOWNLOAD_PENDING, "Falta descargar jornadas previas"},
     {RC_LOGO, "Logo de usuario inválido"},
-    {0x808, "Rango auditado inválido"},
-    {0x902, "Directorio de descarga inexistente"},
+    {RC_NOT_DOWNLOADED, "Aun no se realizaron todas las descargas requeridas"},
+    {RC_EMPTY_PERIOD, "Período sin datos"},
+    {DLL_NO_FOLDER, "Directorio de descarga inexistente"},
 };
 
 int ConsultarDescripcionDeError(int code, char *out, int max) {
@@ -979,4 +1035,75 @@ int EliminarLogo(void) {
     logo_loaded = 0;
     event("Eliminación de logo");
     return dll_result(0);
+}
+
+/* desde and hasta up to 4 digits are Z numbers; longer, ddMMyy dates */
+int Descargar(const char *desde, const char *hasta, const char *path) {
+    if (link_error()) return link_error();
+    int by_z = strlen(desde) <= 4 && strlen(hasta) <= 4, n = 0, *chosen = malloc(sizeof(int) * (z_count + 1));
+    long from = atol(desde), to = atol(hasta);
+    char a[8], b[8];
+    for (int i = 0; i < z_count; i++)
+        if (by_z ? zs[i].number >= from && zs[i].number <= to : in_date_range(zs[i].date, from, to)) chosen[n++] = i;
+    snprintf(a, sizeof a, by_z ? "%04ld" : "%06ld", from);
+    snprintf(b, sizeof b, by_z ? "%04ld" : "%06ld", to);
+    int rc = write_reports(path, a, b, chosen, n);
+    free(chosen);
+    return dll_result(rc);
+}
+
+static int first_pending(void) {
+    for (int i = 0; i < z_count; i++)
+        if (!zs[i].downloaded) return i;
+    return -1;
+}
+
+int DescargarPeriodoPendiente(const char *path) {
+    if (link_error()) return link_error();
+    int i = first_pending();
+    if (i < 0) return dll_result(RC_NO_MORE_DATA);
+    char z[8];
+    snprintf(z, sizeof z, "%04d", zs[i].number);
+    return dll_result(write_reports(path, z, z, &i, 1));
+}
+
+int ConsultarFechaPrimerJornadaPendiente(char *out, int max) {
+    if (link_error()) return link_error();
+    int i = first_pending();
+    if (i < 0) return dll_result(RC_NO_MORE_DATA);
+    snprintf(out, max, "%s", zs[i].date);
+    return dll_result(0);
+}
+
+/* hasta up to 4 digits is a Z number; longer, a ddMMyy date */
+int ConfimarDescarga(const char *hasta) {
+    if (link_error()) return link_error();
+    int by_z = strlen(hasta) <= 4, n = 0;
+    long to = atol(hasta);
+    for (int i = 0; i < z_count; i++)
+        if (by_z ? zs[i].number <= to : in_date_range(zs[i].date, 0, to)) {
+            if (!zs[i].downloaded) return dll_result(RC_NOT_DOWNLOADED);
+            n++;
+        }
+    if (!n) return dll_result(RC_EMPTY_PERIOD);
+    for (int i = 0; i < z_count; i++)
+        if (by_z ? zs[i].number <= to : in_date_range(zs[i].date, 0, to)) zs[i].confirmed = 1;
+    event("Confirmación de descarga hasta %s", hasta);
+    return dll_result(0);
+}
+
+/* the date of the first downloaded Z not confirmed yet, and the last Z of that downloaded run */
+int ConsultarDescargasSinConfirmar(char *date, int date_max, char *z, int z_max) {
+    if (link_error()) return link_error();
+    int first = -1, last = -1;
+    for (int i = 0; i < z_count; i++) {
+        if (zs[i].downloaded && !zs[i].confirmed) {
+            if (first < 0) first = i;
+            last = i;
+        } else if (first >= 0) break;
+    }
+    if (first < 0) return RC_NO_MORE_DATA;
+    snprintf(date, date_max, "%s", zs[first].date);
+    snprintf(z, z_max, "%04d", zs[last].number);
+    return 0;
 }
