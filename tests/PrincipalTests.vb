@@ -143,7 +143,10 @@ Public Class PrincipalTests
     Public Sub LogMenuOpensTheCommunicationLogOfTheLastCommands()
         ClickPrincipal("btnStatus")
         Ui.Run(Sub(w) w.VerRegistroDeComunicaciónLOGToolStripMenuItem.PerformClick())
-        Threading.Thread.Sleep(1000)
+        For i As Integer = 1 To 50
+            If IO.File.Exists(Ui.Opened) Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
         Dim opened As String = IO.File.ReadAllLines(Ui.Opened).Last()
         Assert.EndsWith("registro_comunicacion.txt", opened)
         Dim log As String = IO.File.ReadAllText(opened)
