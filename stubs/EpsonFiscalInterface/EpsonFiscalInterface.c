@@ -96,6 +96,7 @@ static int dhcp;
 static char ip[16] = "127.0.0.1", mask[16] = "255.0.0.0", gateway[16] = "127.0.0.1";
 static int pendrive_auto;
 static char *pendrive_file, *pendrive_new;
+static size_t pendrive_len, pendrive_new_len;
 static int logo_loaded;
 /* certificates */
 static char cf_from[7], cf_to[7], afip_from[7], afip_to[7];
@@ -793,7 +794,7 @@ static int run(int cmd, int ext, char **f, int nf) {
         event("Descarga automática a pendrive %d", pendrive_auto);
         return 0;
     case 0x0925: field("%d", pendrive_auto); return 0;
-    case 0x0930: free(pendrive_new); pendrive_new = dup(""); return 0;
+    case 0x0930: free(pendrive_new); pendrive_new = malloc(1); pendrive_new_len = 0; return 0;
     case 0x0931: {
         if (!pendrive_new) return RC_STATE;
         const char *p = f[0];
@@ -802,8 +803,8 @@ static int run(int cmd, int ext, char **f, int nf) {
             if (strncmp(p, "x'", 2) || !isxdigit((unsigned char)p[2]) || !isxdigit((unsigned char)p[3]) || p[4] != '\'' ||
                 sscanf(p + 2, "%2x", &v) != 1)
                 return 0x20B;
-            char c[2] = {(char)v, 0};
-            append_raw(&pendrive_new, c);
+            pendrive_new = realloc(pendrive_new, pendrive_new_len + 1);
+            pendrive_new[pendrive_new_len++] = (char)v;
             p += 5;
         }
         return 0;
@@ -813,7 +814,8 @@ static int run(int cmd, int ext, char **f, int nf) {
         free(pendrive_file);
         pendrive_file = pendrive_new;
         pendrive_new = NULL;
-        event("Períodos de pendrive (%zu bytes)", strlen(pendrive_file));
+        pendrive_len = pendrive_new_len;
+        event("Períodos de pendrive (%zu bytes)", pendrive_len);
         return 0;
     case 0x0941: case 0x0942: {
         int from = atoi(f[0]), to = atoi(f[1]), found = 0;
