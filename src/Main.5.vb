@@ -791,6 +791,7 @@ Partial Public Class Main
                                 CheckBoxImprimirDomicilioComercial, CheckBoxImprimirDatosFiscales}
         Dim dnfh As Control() = {CheckBoxImprimirDetallePagos, CheckBoxSepararEncabezadoYColas, CheckBoxImprimirNombreFantasia,
                                  CheckBoxImprimirLogoUsuario, CheckBoxSepararMontoTotal, CheckBoxImprimirQR}
+        Dim all_options As Control() = ticket.Union(dnf).Union(dnfh).ToArray()
         Dim chosen As Control()
         Select Case ComboBoxTipoComprobante.Text
             Case "Tique/Tique Nota de crédito"
@@ -804,9 +805,9 @@ Partial Public Class Main
             Case "DNFHs"
                 chosen = dnfh
             Case Else
-                chosen = ticket.Union(dnf).Union(dnfh).ToArray()
+                chosen = all_options
         End Select
-        For Each option_control As Control In ticket.Union(dnf).Union(dnfh)
+        For Each option_control As Control In all_options
             option_control.Enabled = chosen.Contains(option_control)
         Next
     End Sub

@@ -444,6 +444,11 @@ static int in_date_range(const char *date, long from, long to) {
     return yymmdd(a) <= yymmdd(date) && yymmdd(date) <= yymmdd(b);
 }
 
+/* a Z closure within a range of Z numbers, or else of ddMMyy dates */
+static int z_in_range(const ZClosure *z, int by_z, long from, long to) {
+    return by_z ? z->number >= from && z->number <= to : in_date_range(z->date, from, to);
+}
+
 /* Writes the reports of the Z closures first..last (indexes into zs) and marks them downloaded. */
 static int write_reports(const char *path, const char *from, const char *to, int *chosen, int n) {
     struct stat st;
@@ -820,7 +825,7 @@ static int run(int cmd, int ext, char **f, int nf) {
     case 0x0941: case 0x0942: {
         int from = atoi(f[0]), to = atoi(f[1]), found = 0;
         for (int i = 0; i < z_count; i++)
-            if (cmd == 0x0942 ? zs[i].number >= from && zs[i].number <= to : in_date_range(zs[i].date, from, to)) found++;
+            if (z_in_range(&zs[i], cmd == 0x0942, from, to)) found++;
         if (!found) return RC_EMPTY_PERIOD;
         event("Descarga a pendrive %s-%s", f[0], f[1]);
         return 0;
@@ -1046,7 +1051,7 @@ int Descargar(const char *desde, const char *hasta, const char *path) {
     long from = atol(desde), to = atol(hasta);
     char a[8], b[8];
     for (int i = 0; i < z_count; i++)
-        if (by_z ? zs[i].number >= from && zs[i].number <= to : in_date_range(zs[i].date, from, to)) chosen[n++] = i;
+        if (z_in_range(&zs[i], by_z, from, to)) chosen[n++] = i;
     snprintf(a, sizeof a, by_z ? "%04ld" : "%06ld", from);
     snprintf(b, sizeof b, by_z ? "%04ld" : "%06ld", to);
     int rc = write_reports(path, a, b, chosen, n);
@@ -1083,13 +1088,13 @@ int ConfimarDescarga(const char *hasta) {
     int by_z = strlen(hasta) <= 4, n = 0;
     long to = atol(hasta);
     for (int i = 0; i < z_count; i++)
-        if (by_z ? zs[i].number <= to : in_date_range(zs[i].date, 0, to)) {
+        if (z_in_range(&zs[i], by_z, 0, to)) {
             if (!zs[i].downloaded) return dll_result(RC_NOT_DOWNLOADED);
             n++;
         }
     if (!n) return dll_result(RC_EMPTY_PERIOD);
     for (int i = 0; i < z_count; i++)
-        if (by_z ? zs[i].number <= to : in_date_range(zs[i].date, 0, to)) zs[i].confirmed = 1;
+        if (z_in_range(&zs[i], by_z, 0, to)) zs[i].confirmed = 1;
     event("Confirmación de descarga hasta %s", hasta);
     return dll_result(0);
 }
