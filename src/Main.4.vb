@@ -50,6 +50,7 @@ Partial Public Class Main
         txtCAF_visible_for_user.Dock = DockStyle.Fill
 
         txtCAF_visible_for_user.ContextMenuStrip = New ContextMenuStrip
+        txtCAF_visible_for_user.ContextMenu = Nothing
         Dim mnuItem1 As System.Windows.Forms.ToolStripMenuItem = New ToolStripMenuItem With {
                                                                                                   .Text = "&Copiar",
                                                                                                   .Name = "CAFmnuItem1"}
@@ -66,6 +67,7 @@ Partial Public Class Main
         txtSAF_visible_for_user.Dock = DockStyle.Fill
 
         txtSAF_visible_for_user.ContextMenuStrip = New ContextMenuStrip
+        txtSAF_visible_for_user.ContextMenu = Nothing
         Dim mnuItem3 As System.Windows.Forms.ToolStripMenuItem = New ToolStripMenuItem With {
                                                                                                   .Text = "&Copiar",
                                                                                                   .Name = "SAFmnuItem1"}
@@ -202,6 +204,7 @@ Partial Public Class Main
 
     Private Sub Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The port is closed before the application exits.
+        RemoveHandler Me.FormClosing, AddressOf Main_FormClosing ' Mono's Application.Exit raises FormClosing again.
         FiscalPrinter.Close()
 
         Call Application.Exit()

@@ -379,7 +379,7 @@ Partial Public Class Main
             Exit Sub
         End If
 
-        If FiscalPrinter.GetStdVAT = "" Then
+        If FiscalPrinter.GetStdVAT.Trim = "" Then
             txtStatus.Text = "Falta configurar la tasa de IVA estándar"
             txtStatus.Font = New Font("Tahoma", 14, FontStyle.Regular)
             txtStatus.ForeColor = Color.Red
@@ -1158,7 +1158,7 @@ Partial Public Class Main
 
     Private Sub download_btn_week_pending_Click(sender As Object, e As EventArgs) Handles download_btn_week_pending.Click
         Dim pending As String = FiscalPrinter.ConsultarFechaDeLaPrimerJornadaPendiente()
-        download_description.Text = "Primera jornada pendiente de descarga: " & FiscalPrinter._convertddmmyy_to_date_string(pending)
+        download_description.Text = If(pending = "", "", "Primera jornada pendiente de descarga: " & FiscalPrinter._convertddmmyy_to_date_string(pending))
 
         RefreshFPStatus(False, False, False, False)
 

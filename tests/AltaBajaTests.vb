@@ -50,13 +50,42 @@ Public Class AltaBajaTests
     End Sub
 
     <Fact>
-    Public Sub CafIsPastedAndCopied()
+    Public Sub CafIsPastedAndCopiedAndTheMenusCopySafAndPasteCaf()
         Ui.Run(Sub(w) Clipboard.SetText(Caf(Serial)))
         Ui.Click(AddressOf Alta, Function(w) w.btnPasteCAF)
         Assert.Equal(Caf(Serial), Ui.Run(Function(w) w.txtCAF_visible_for_user.Text))
         Ui.Run(Sub(w) Clipboard.SetText("otra cosa"))
         Ui.Click(AddressOf Alta, Function(w) w.btnCopyCAF)
         Assert.Equal(Caf(Serial), Ui.Run(Function(w) Clipboard.GetText()))
+
+        Ui.Click(AddressOf Alta, Function(w) w.btnGetSAF)
+        Dim saf As String = Ui.Run(Function(w) w.txtSAF.Text)
+        RightClick(Function(w) w.txtSAF_visible_for_user, "&Copiar")
+        Assert.Equal(saf, Ui.Run(Function(w) Clipboard.GetText()))
+        RightClick(Function(w) w.txtCAF_visible_for_user, "&Pegar")
+        Assert.Equal(saf, Ui.Run(Function(w) w.txtCAF.Text))
+    End Sub
+
+    ''' <summary>Right-clicks the box on the screen, then clicks the item of the program's menu, which must have opened.</summary>
+    Private Shared Sub RightClick(box As Func(Of SATF.Main, TextBox), item As String)
+        Dim at As Drawing.Point = Ui.Run(Function(w)
+                                     w.TabControl1.SelectedTab = w.TabPage5
+                                     CType(box(w).Parent.Parent, TabControl).SelectedTab = CType(box(w).Parent, TabPage)
+                                     Return box(w).PointToScreen(New Drawing.Point(20, 20))
+                                 End Function)
+        Ui.Xdotool(Nothing, "mousemove " & at.X & " " & at.Y & " click 3")
+        For i As Integer = 1 To 20
+            If Ui.Run(Function(w) box(w).ContextMenuStrip.Visible) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.True(Ui.Run(Function(w) box(w).ContextMenuStrip.Visible), "the program's menu did not open")
+        at = Ui.Run(Function(w)
+                        Dim strip As ContextMenuStrip = box(w).ContextMenuStrip
+                        Dim bounds As Drawing.Rectangle = strip.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = item).Bounds
+                        Return strip.PointToScreen(New Drawing.Point(bounds.X + bounds.Width \ 2, bounds.Y + bounds.Height \ 2))
+                    End Function)
+        Ui.Xdotool(Nothing, "mousemove " & at.X & " " & at.Y & " click 1")
+        Threading.Thread.Sleep(500)
     End Sub
 
     <Fact>

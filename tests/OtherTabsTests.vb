@@ -212,7 +212,7 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub PendingPeriodIsShownAndDownloadedOneDayAfterAnother()
+    Public Sub PendingPeriodIsShownAndDownloadedOneDayAfterAnotherUntilNoneIsLeft()
         ClosedDay()
         ClosedDay()
         Dim folder As String = NewFolder()
@@ -223,6 +223,12 @@ Public Class DownloadTests
         Dim days As String() = IO.Directory.GetFiles(folder, "*_CTD.txt").Select(Function(f) Regex.Match(IO.Path.GetFileName(f), "_(\d{4})_\d{4}_").Groups(1).Value).OrderBy(Function(z) z).ToArray()
         Assert.Equal(2, days.Length)
         Assert.Equal(CInt(days(0)) + 1, CInt(days(1)))
+        For i As Integer = 1 To 10
+            Ui.Click(AddressOf Descargas, Function(w) w.download_btn_week_pending)
+            If Ui.Run(Function(w) w.download_description.Text) = "" Then Exit For
+            Ui.Click(AddressOf Descargas, Function(w) w.download_btn_download_week_pending)
+        Next
+        Assert.Equal("", Ui.Run(Function(w) w.download_description.Text))
     End Sub
 
     <Fact>

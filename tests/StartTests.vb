@@ -4,7 +4,7 @@
 Public Class StartTests
 
     <Fact>
-    Public Sub StartOpensTheWindowOnPrincipalWithItsFolders()
+    Public Sub StartOpensTheWindowOnPrincipalWithItsFoldersAndSalirEndsIt()
         Dim home As String = IO.Path.Combine(IO.Path.GetTempPath(), "satf-home-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(home)
         ' A display of its own, so that no other window of the tests answers for the program's.
@@ -31,6 +31,11 @@ Public Class StartTests
                 Assert.False(program.HasExited)
                 Dim folders As String() = IO.Directory.GetDirectories(home, "SATF", IO.SearchOption.AllDirectories)
                 Assert.Contains(folders, Function(f) IO.Directory.Exists(IO.Path.Combine(f, "Descargas")) AndAlso IO.Directory.Exists(IO.Path.Combine(f, "Logos")))
+
+                ' Archivo > Salir, clicked where the menu shows.
+                Ui.Xdotool(display, "search --name ""^Mivolix SATF TM-T900FA$"" mousemove --window %1 26 11 click 1 sleep 1 mousemove --window %1 68 64 click 1")
+                Assert.True(program.WaitForExit(15000), "Salir left the program running")
+                Assert.Equal(0, program.ExitCode)
             Finally
                 If Not program.HasExited Then program.Kill()
                 screen.Kill()
@@ -39,13 +44,7 @@ Public Class StartTests
     End Sub
 
     Private Function WindowExists(display As String, name As String) As Boolean
-        Dim info As New ProcessStartInfo("xdotool", "search --name """ & name & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        info.EnvironmentVariables("DISPLAY") = display
-        Using search As Process = Process.Start(info)
-            Dim output As String = search.StandardOutput.ReadToEnd()
-            search.WaitForExit()
-            Return output.Trim().Length > 0
-        End Using
+        Return Ui.Xdotool(display, "search --name """ & name & """").Trim().Length > 0
     End Function
 
     <Fact>

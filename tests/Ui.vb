@@ -151,4 +151,15 @@ Public Module Ui
     Public Function Status() As String
         Return Run(Function(w) w.txtStatus.Text)
     End Function
+
+    ''' <summary>Runs xdotool on the display given, or on the tests' own.</summary>
+    Public Function Xdotool(display As String, arguments As String) As String
+        Dim info As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        If display IsNot Nothing Then info.EnvironmentVariables("DISPLAY") = display
+        Using search As Process = Process.Start(info)
+            Dim output As String = search.StandardOutput.ReadToEnd()
+            search.WaitForExit()
+            Return output
+        End Using
+    End Function
 End Module
