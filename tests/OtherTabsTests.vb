@@ -232,12 +232,13 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub TransactionMemoryInfoListsTheLastZClosures()
+    Public Sub TransactionMemoryInfoListsTheLastZClosuresAndTheSizeInGB()
         Dim day = ClosedDay()
         Ui.Click(AddressOf Descargas, Function(w) w.download_btn_info)
         Dim info As String = Ui.Run(Function(w) w.download_description.Text)
         Assert.Contains("Z " & day.Z & "  " & Date.Today.ToString("dd/MM/yyyy"), info)
-        Assert.Matches("Tamaño: [\d,.]+ GB", info)
+        Assert.Matches("Tamaño: 2[.,]000 GB", info)
+        Assert.Matches("Disponible: (1[.,]99\d|2[.,]000) GB", info)
     End Sub
 
     ''' <summary>The designer declares this list Private.</summary>

@@ -70,34 +70,49 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub CashierReportTotalsTheDocumentsSinceTheLastOne()
+    Public Sub CashierReportTotalsTheDocumentsSinceTheLastXOrZLessTheCreditNotes()
         ClickPrincipal("btnX")
         ClickPrincipal("btnTicket")
         ClickPrincipal("btnTicket")
+        ClickPrincipal("btnCreditNote")
         Dim mark As Integer = Ui.PaperText().Length
         ClickPrincipal("btnX")
         Dim report As String = Ui.PaperSince(mark)
         Assert.Contains("CIERRE X", report)
-        Assert.Contains("Documentos: 2", report)
-        Assert.Contains("Total: 2.00", report)
+        Assert.Contains("Documentos: 3", report)
+        Assert.Contains("Total: 1.00", report)
+
+        ClickPrincipal("btnTicket")
+        ClickPrincipal("btnZ")
+        ClickPrincipal("btnTicket")
+        mark = Ui.PaperText().Length
+        ClickPrincipal("btnX")
+        Assert.Contains("Documentos: 1", Ui.PaperSince(mark))
     End Sub
 
     <Fact>
-    Public Sub EstadoJornadaAnswersAndPrintsTheDayStatus()
+    Public Sub EstadoJornadaAnswersAndPrintsTheDayStatusWithTheDaysDocuments()
+        ClickPrincipal("btnZ")
+        ClickPrincipal("btnTicket")
+        ClickPrincipal("btnTicket")
+        ClickPrincipal("btnX")
         Dim mark As Integer = Ui.PaperText().Length
         ClickPrincipal("btnJournalStatus")
         Assert.Contains("Comando exitoso: 0803", Ui.StatusHistory)
         Assert.Contains("ESTADO DE LA JORNADA FISCAL", Ui.PaperSince(mark))
+        Assert.Contains("Documentos en la jornada: 2", Ui.PaperSince(mark))
     End Sub
 
     <Fact>
     Public Sub CierreZPrintsTheReportCountsUpAndClosesTheDay()
+        ClickPrincipal("btnZ")
         Dim before As Integer = LastZ()
         ClickPrincipal("btnTicket")
+        ClickPrincipal("btnX")
         Assert.Equal("Jornada Fiscal abierta", Ui.Run(Function(w) w.lblJournalSts.Text))
         Dim mark As Integer = Ui.PaperText().Length
         ClickPrincipal("btnZ")
-        Assert.Contains("CIERRE Z Nro " & (before + 1).ToString("0000"), Ui.PaperSince(mark))
+        Assert.Contains("CIERRE Z Nro " & (before + 1).ToString("0000") & vbLf & "Documentos en la jornada: 1", Ui.PaperSince(mark))
         Assert.Equal("Jornada Fiscal cerrada", Ui.Run(Function(w) w.lblJournalSts.Text))
         Assert.Equal(before + 1, LastZ())
     End Sub

@@ -86,8 +86,8 @@ static char *events;
 static int doc_kind, doc_code, doc_items;
 static long doc_total;
 static char *doc_text;
-/* X report */
-static int x_docs;
+/* X report: documents since the last X or Z; the day's documents, since the last Z */
+static int x_docs, day_docs;
 static long x_total;
 /* preferences, printer settings */
 static int prefs[0x11][2], payment_summary, intel_cut, font_b, density = 1;
@@ -317,7 +317,8 @@ static int close_doc(int kind) {
     doc_footer();
     store_doc(doc_code, number);
     x_docs++;
-    x_total += doc_total;
+    day_docs++;
+    x_total += strstr(kind_name(doc_code), "CREDITO") ? -doc_total : doc_total;
     event("Cierre de %s Nro %08d", kind_name(doc_code), number);
     doc_kind = 0;
     field("%d", number);
@@ -341,9 +342,11 @@ static int z_close(void) {
     ZClosure *z = &zs[z_count++];
     z->number = z_count;
     strcpy(z->date, when);
-    snprintf(body, sizeof body, "CIERRE Z Nro %04d\nDocumentos desde el Cierre X: %d\n", z_count, x_docs);
+    snprintf(body, sizeof body, "CIERRE Z Nro %04d\nDocumentos en la jornada: %d\n", z_count, day_docs);
     report("INFORME DIARIO DE CIERRE Z", body);
     day_open = 0;
+    x_docs = day_docs = 0;
+    x_total = 0;
     event("Cierre Z Nro %04d", z_count);
     return 0;
 }
@@ -529,8 +532,9 @@ static int run(int cmd, int ext, char **f, int nf) {
             long used = 0;
             for (int i = 0; i < doc_count; i++) used += (long)strlen(docs[i].text);
             field("Jano"); field("54"); field("1"); field("2"); field("7"); field("T900"); field("TM-T900FA");
-            field("01"); field("2147483648"); field("01"); field("01"); field("S"); field("0");
-            field("%ld", 2147483648L - used); field("%d", 100000 - doc_count);
+            /* sizes in KB */
+            field("01"); field("2097152"); field("01"); field("01"); field("S"); field("0");
+            field("%ld", (2147483648L - used) / 1024); field("%d", 100000 - doc_count);
         }
         return 0;
     case 0x020B:
@@ -761,9 +765,9 @@ static int run(int cmd, int ext, char **f, int nf) {
         return 0;
     case 0x0803:
         snprintf(buf, sizeof buf, "Jornada fiscal: %s\nÚltimo Cierre Z: %04d\nDocumentos en la jornada: %d\n",
-                 day_open ? "abierta" : "cerrada", z_count, x_docs);
+                 day_open ? "abierta" : "cerrada", z_count, day_docs);
         report("ESTADO DE LA JORNADA FISCAL", buf);
-        field(day_open ? "S" : "N"); field("%d", z_count); field("%d", x_docs); field("%d", z_capacity - z_count);
+        field(day_open ? "S" : "N"); field("%d", z_count); field("%d", day_docs); field("%d", z_capacity - z_count);
         return 0;
     case 0x080A:
         if (strcmp(f[0], "83")) return RC_NUMERIC;
@@ -870,7 +874,7 @@ static int run(int cmd, int ext, char **f, int nf) {
         for (int bit = 0; bit < 14; bit++) field(prefs[s][0] >> bit & 1 ? "S" : "N");
         field("N"); field("N"); field(prefs[s][0] >> 14 & 1 ? "S" : "N");
         field("%s", pref_text[s]);
-        field("%s", pref_code[s][0] ? pref_code[s] : "8");
+        field("%s", pref_code[s]);
         return 0;
     }
     /* cancels with nothing of theirs to cancel */
