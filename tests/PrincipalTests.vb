@@ -99,8 +99,9 @@ Public Class PrincipalTests
         Dim mark As Integer = Ui.PaperText().Length
         ClickPrincipal("btnJournalStatus")
         Assert.Contains("Comando exitoso: 0803", Ui.StatusHistory)
-        Assert.Contains("ESTADO DE LA JORNADA FISCAL", Ui.PaperSince(mark))
-        Assert.Contains("Documentos en la jornada: 2", Ui.PaperSince(mark))
+        Dim report As String = Ui.PaperSince(mark)
+        Assert.Contains("ESTADO DE LA JORNADA FISCAL", report)
+        Assert.Contains("Documentos en la jornada: 2", report)
     End Sub
 
     <Fact>
