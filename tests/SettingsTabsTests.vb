@@ -107,6 +107,21 @@ Public Class SettingsTabsTests
 
     <Fact>
     Public Sub PreferencesSentForATypeComeBackForItAndNotForAnother()
+        ' No test before this one sends Tique preferences: Obtener reads the printer's starting ones.
+        ChooseType("Tique/Tique Nota de crédito")
+        Ui.Run(Sub(w) w.ComboBoxCodigoPagoAutomatico.SelectedIndex = 4)
+        Ui.Click(Function(w) w.TabPage4, Function(w) w.btnGetPref)
+        Assert.Equal("8 - Efectivo", Ui.Run(Function(w) w.ComboBoxCodigoPagoAutomatico.Text))
+        Ui.Run(Sub(w)
+                   w.TextBoxDescripcionPagoAutomatico.Text = "PAGO CONTADO"
+                   w.ComboBoxCodigoPagoAutomatico.SelectedIndex = 2
+               End Sub)
+        Ui.Click(Function(w) w.TabPage4, Function(w) w.btnSetPref)
+        Ui.Run(Sub(w) w.ComboBoxCodigoPagoAutomatico.SelectedIndex = 0)
+        Ui.Click(Function(w) w.TabPage4, Function(w) w.btnGetPref)
+        Assert.Equal("PAGO CONTADO", Ui.Run(Function(w) w.TextBoxDescripcionPagoAutomatico.Text))
+        Assert.Equal("20 - Tarjeta de credito", Ui.Run(Function(w) w.ComboBoxCodigoPagoAutomatico.Text))
+
         ChooseType("Nota de crédito")
         Ui.Run(Sub(w)
                    w.CheckBoxImprimirQR.Checked = True

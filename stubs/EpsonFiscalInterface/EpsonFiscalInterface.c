@@ -91,7 +91,9 @@ static int x_docs, day_docs;
 static long x_total;
 /* preferences, printer settings */
 static int prefs[0x11][2], payment_summary, intel_cut, font_b, density = 1;
-static char pref_text[0x11][256], pref_code[0x11][8];
+static char pref_text[0x11][256];
+/* each type's payment code; a printer holds one from the start */
+static char pref_code[0x11][8] = { [0x0A] = "8", [0x0B] = "8", [0x0D] = "8", [0x0E] = "8", [0x10] = "8" };
 static int dhcp;
 static char ip[16] = "127.0.0.1", mask[16] = "255.0.0.0", gateway[16] = "127.0.0.1";
 static int pendrive_auto;
