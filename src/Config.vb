@@ -39,7 +39,7 @@ Public Class Config
             '---  Verificar puerto 
 
             Using New Centered_MessageBox(Me)
-                MessageBox.Show("No se pudo establecer conexión con el puerto selecionado", "Configuración")
+                MessageBox.Show("No se pudo establecer conexión con el puerto selecionado" & If(strError = "", "", vbNewLine & strError), "Configuración")
             End Using
         End If
         Cursor.Current = old_cursor
@@ -50,9 +50,8 @@ Public Class Config
     End Sub
 
     Private Sub cmbCommPort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCommPort.SelectedIndexChanged
-        ' Index 16 ties to the list built in Config_Load: USB at 0, COM1..COMn at 1..n, so 16 is
-        ' the first "lan:" entry only when n is 15.
-        Dim enabledControls As Boolean = Not (cmbCommPort.SelectedIndex = 16)
+        ' The "lan:" entries that Config_Load adds after the COM ports take no speed.
+        Dim enabledControls As Boolean = Not (CStr(cmbCommPort.SelectedItem) Like "lan:*")
 
         lblBaudRate.Enabled = enabledControls
         cmbBaudRate.Enabled = enabledControls

@@ -491,7 +491,7 @@ Module FiscalPrinter
     Dim szUserParh As String = ""
     retval = DetenerLog()
     '
-    If retval <> ERROR_NINGUNO Then
+    If retval = ERROR_NINGUNO Then
       Return True
     Else
       Return False
@@ -638,7 +638,7 @@ Module FiscalPrinter
       ' 65534, the "Error capturado por la DLL" entry of ReturnCodeString. The full code stays in
       ' ReturnCodeDll, which ReturnCodeHex and ReturnCodeString check first.
       ReturnCode = 65534
-      ReturnCodeDll = dll_codigo_de_retorno
+      ReturnCodeDll = retval
     Else
       ReturnCode = Convert.ToUInt16(retval)
       ReturnCodeDll = retval
@@ -1098,11 +1098,11 @@ Module FiscalPrinter
 
     richStr = ""
     For i As Integer = 0 To srcstr.Length - 1
-      If srcstr(i) = "@" Then
+      If srcstr(i) = "@" AndAlso i + 1 < srcstr.Length Then
         reading = 1
         exclam = False
         found = True
-        If srcstr(i + 1) = "!" Then
+        If srcstr(i + 1) = "!" AndAlso i + 2 < srcstr.Length Then
           reading = 2
           exclam = True
         End If
@@ -1242,8 +1242,8 @@ Module FiscalPrinter
       If (TryConnection(PortIndex, BaudRate(i)) = True) Then
         Return i
       End If
-      ' This means there is not window any more
-      If CommPortAvailable = False Then
+      ' The port could not be set up at all (the DLL threw), so no other speed will answer
+      If CommPortAvailableDescription = "(Ninguno)" Then
         Return -1
       End If
     Next
@@ -3436,7 +3436,7 @@ Module FiscalPrinter
     Else
       ParseStatus(0)
       If ReturnCode <> 0 Then
-        EnviarComandoMsg = "Código de retorno: " & Hex(dll_error).PadLeft(8, "0") & " - " & strTicketAnswer.ToString & " - " & "Comando DLL: " & LastCommandDLL
+        EnviarComandoMsg = "Código de retorno: " & ReturnCodeHex() & " - " & ReturnCodeString() & " - " & "Comando DLL: " & LastCommandDLL
 
         EnviarComandoThreadisRunning = False
       Else
@@ -3619,7 +3619,6 @@ Module FiscalPrinter
 
     Dim reimprimir_integer As Integer = 0
     Dim actual As String = ""
-    tipo_certificado = 0
     rc = Send(1082, reimprimir_integer, tipo_certificado)
     If rc = False Then
       Return ""

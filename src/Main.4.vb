@@ -586,6 +586,7 @@ Partial Public Class Main
 
             Select Case CUShort((FiscalPrinter.PrinterStatus And &H1000) >> 12)
                 Case 0
+                    lblCashDrawer.ForeColor = System.Drawing.Color.Black
                     lblCashDrawer.Text = "Cajon de dinero cerrado"
                 Case 1
                     lblCashDrawer.ForeColor = System.Drawing.Color.Green

@@ -134,12 +134,12 @@ Partial Public Class Main
     ''' with the same name and signature cannot coexist. Like the binding above, it yields
     ''' IntPtr.Zero when nothing matches.
     ''' </summary>
-    Private Declare Function ethernet_ip_web_browser_FindWindow2 Lib "user32" Alias "FindWindowW" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    Private Declare Unicode Function ethernet_ip_web_browser_FindWindow2 Lib "user32" Alias "FindWindowW" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
     ''' <summary>
     ''' Windows may refuse to bring another window to the front, and then the call returns zero.
     ''' Only a nonzero result means the window was brought forward.
     ''' </summary>
-    Private Declare Function ethernet_ip_web_browser_SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hWnd As IntPtr) As Long
+    Private Declare Function ethernet_ip_web_browser_SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hWnd As IntPtr) As Integer
 #End Region
 
 End Class

@@ -13,7 +13,7 @@ Public Class SettingsTabsTests
     Public Sub HeadersAndTrailersSentComeBackWithRichTextAttributes()
         Dim issuer As String() = {"@b@uNegrita subrayada@!b solo subrayada", "Mail: ventas@@comercio.com", "", "", "", "", "", "", "", "Línea 10"}
         Lines(Function(w) w.TextBox1, issuer)
-        Lines(Function(w) w.TextBox2, "Cliente", "", "", "", "", "", "", "", "", "")
+        Lines(Function(w) w.TextBox2, "Cliente@", "", "", "", "", "", "", "", "", "")
         Lines(Function(w) w.TextBox3, "Gracias por su compra", "", "", "", "", "", "", "", "", "Cola 10")
         Ui.Answer = DialogResult.Yes
         Ui.Click(Function(w) w.TabPage2, Function(w) w.btnSendHeaders1)
@@ -25,7 +25,7 @@ Public Class SettingsTabsTests
                End Sub)
         Ui.Click(Function(w) w.TabPage2, Function(w) w.btnGetHT)
         Assert.Equal(issuer, Ui.Run(Function(w) w.TextBox1.Lines))
-        Assert.Equal("Cliente", Ui.Run(Function(w) w.TextBox2.Lines(0)))
+        Assert.Equal("Cliente@@", Ui.Run(Function(w) w.TextBox2.Lines(0)))
         Assert.Equal("Cola 10", Ui.Run(Function(w) w.TextBox3.Lines(9)))
     End Sub
 
