@@ -24,7 +24,7 @@
 #define MAX_FIELDS 64
 #define BLOCK 1024
 
-/* Return codes of the library itself (IsDLLlowLevelCommunicationError in Main.4.vb). */
+/* Return codes of the library itself (IsDLLlowLevelCommunicationError in Main.Principal.vb). */
 #define DLL_DEVICE_NOT_FOUND 0x1000001
 #define DLL_PORT_NOT_AVAILABLE 0x1000002
 #define DLL_ALREADY_CONNECTED 0x1000003
