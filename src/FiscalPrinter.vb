@@ -223,10 +223,6 @@ Module FiscalPrinter
   Private Const ESTADO_CONEXION = 9003
   Private Const ERROR_ESTADO_CONEXION_IDLE = &H1
   ''' <summary>
-  ''' Same value as ESTADO_CONEXION; the connection checks in Send and DLLGuiStart use this name.
-  ''' </summary>
-  Private Const ID_ESTADO_CONEXION = 9003
-  ''' <summary>
   ''' Used both as the StringBuilder capacity and as the maximum length passed to the DLL, so the
   ''' two stay equal.
   ''' </summary>
@@ -259,7 +255,7 @@ Module FiscalPrinter
   ''' Holds the worker of whichever command is running; starting another command replaces it.
   ''' </summary>
   Private EnviarComandoThread As System.Threading.Thread
-  Private Declare Function SetLog Lib "EpsonFiscalInterface.dll" (ByVal szUserParh As String, ByVal bUserAction As Byte) As Integer
+  Private Declare Function SetLog Lib "EpsonFiscalInterface.dll" (ByVal szUserPath As String, ByVal bUserAction As Byte) As Integer
   Private Declare Sub setComPort Lib "EpsonFiscalInterface.dll" (ByVal portnumber As Integer)
   Private Declare Function getComPort Lib "EpsonFiscalInterface.dll" () As Integer
   Private Declare Sub setBaudRate Lib "EpsonFiscalInterface.dll" (ByVal baud As Integer)
@@ -270,7 +266,7 @@ Module FiscalPrinter
   Private Declare Function getPrinterStatus Lib "EpsonFiscalInterface.dll" () As Integer
   Private Declare Function getReturnCode Lib "EpsonFiscalInterface.dll" () As Integer
   Private Declare Function getExtraFieldCount Lib "EpsonFiscalInterface.dll" () As Integer
-  Private Declare Sub GetAPIVersion Lib "EpsonFiscalInterface.dll" (ByVal portnumber As System.Text.StringBuilder)
+  Private Declare Sub GetAPIVersion Lib "EpsonFiscalInterface.dll" (ByVal version As System.Text.StringBuilder)
   Private Declare Sub OpenPort Lib "EpsonFiscalInterface.dll" ()
   Private Declare Sub ClosePort Lib "EpsonFiscalInterface.dll" ()
   Private Declare Sub Purge Lib "EpsonFiscalInterface.dll" ()
@@ -455,7 +451,6 @@ Module FiscalPrinter
       ' ==============================================================================================
       '
     Catch ex As Exception
-      Dim ex_type As Type = ex.GetType()
 
       If ex.GetType().FullName = "System.DllNotFoundException" Then
         MessageDLLNotFound()
@@ -488,7 +483,6 @@ Module FiscalPrinter
     'EXPORTA DLL
     'extern "C" INTERFACE_API int  DetenerLog();
     Dim retval As Integer = 0
-    Dim szUserParh As String = ""
     retval = DetenerLog()
     '
     If retval = ERROR_NINGUNO Then
@@ -546,11 +540,11 @@ Module FiscalPrinter
       ' "USB" in any case maps to DLL port "0", and "COMn" maps to "n". Anything else goes to the
       ' DLL unchanged. A value shorter than three characters that is not "USB" makes Substring
       ' throw; that lands in the Catch and returns False.
-      If com_port.Trim.ToUpper.Trim = "USB" Then
+      If com_port.Trim.ToUpper = "USB" Then
         Dim index As String = "0" 'nro de puerto en la ENUMERACION SELECCIONADA (USB-DLL vs COM-DLL) 
         ConfigurarPuerto(index)
 
-      ElseIf (com_port.Trim.ToUpper.Trim.Substring(0, 3) = "COM") Then
+      ElseIf (com_port.Trim.ToUpper.Substring(0, 3) = "COM") Then
         com_num = com_port.Trim.Substring(3)
         ConfigurarPuerto(com_num)
 
@@ -565,14 +559,13 @@ Module FiscalPrinter
       If IsNumeric(com_port) Then
         ' A plain number reached the DLL unchanged through the Else branch above, but it is
         ' labelled here as a COM port.
-        CommPortAvailableDescription = "COM" & com_port.ToString & ", " & baud_rate.ToString & "bps"
+        CommPortAvailableDescription = "COM" & com_port & ", " & baud_rate.ToString & "bps"
       ElseIf (com_num <> "") Then
-        CommPortAvailableDescription = "COM" & com_num.ToString & ", " & baud_rate.ToString & "bps"
+        CommPortAvailableDescription = "COM" & com_num & ", " & baud_rate.ToString & "bps"
       Else
         CommPortAvailableDescription = com_port
       End If
     Catch ex As Exception
-      Dim ex_type As Type = ex.GetType()
       If ex.GetType().FullName = "System.DllNotFoundException" Then
         MessageDLLNotFound()
       End If
@@ -633,7 +626,7 @@ Module FiscalPrinter
     Dim printer_status As Integer = getPrinterStatus()
     '
     '
-    If retval > 65535 Then
+    If retval > UInt16.MaxValue Then
       ' DLL codes are above 65535 and do not fit the UInt16 ReturnCode. ReturnCode therefore gets
       ' 65534, the "Error capturado por la DLL" entry of ReturnCodeString. The full code stays in
       ' ReturnCodeDll, which ReturnCodeHex and ReturnCodeString check first.
@@ -746,9 +739,8 @@ Module FiscalPrinter
     '   La rutina fuerza el estado online de la libreria
     '
     Try
-      r = ConsultarEstado(ID_ESTADO_CONEXION, estado_local)
+      r = ConsultarEstado(ESTADO_CONEXION, estado_local)
     Catch ex As Exception
-      Dim ex_type As Type = ex.GetType()
 
       If ex.GetType().FullName = "System.DllNotFoundException" Then
         MessageDLLNotFound()
@@ -819,21 +811,11 @@ Module FiscalPrinter
     If list.Length > 0 Then
       For i = LBound(list) To UBound(list)
         is_nothing = True
-        Try
-          ' A Nothing item passes both checks unchanged, because the second one throws and is
-          ' caught. It becomes an empty field, the same as passing "". Any other value goes
-          ' through ToString, so integers travel as decimal text.
-          If list(i) IsNot Nothing Then
-            is_nothing = False
-          End If
-        Catch
-        End Try
-        Try
-          If list(i).GetType IsNot Nothing Then
-            is_nothing = False
-          End If
-        Catch
-        End Try
+        ' A Nothing item becomes an empty field, the same as passing "". Any other value goes
+        ' through ToString, so integers travel as decimal text.
+        If list(i) IsNot Nothing Then
+          is_nothing = False
+        End If
         If is_nothing Then
           EnviarComandoData = EnviarComandoData & "|"
         Else
@@ -888,7 +870,7 @@ Module FiscalPrinter
     '   Todo lo que sigue son efectos secundarios porque la funcion no hace nada. 
     '   La rutina fuerza el estado online de la libreria
     '
-    r = ConsultarEstado(ID_ESTADO_CONEXION, estado_local)
+    r = ConsultarEstado(ESTADO_CONEXION, estado_local)
     If r <> 0 Then
       '
       '   Desconectado desde el inicio
@@ -925,9 +907,9 @@ Module FiscalPrinter
     '
     Dim data As String
     data = Chr((comando And &HFF00) >> 8) & Chr(comando And &HFF)
-    AddDataField(data, Len(Chr((comando And &HFF00) >> 8) & Chr(comando And &HFF)))
+    AddDataField(data, Len(data))
     data = Chr((extension And &HFF00) >> 8) & Chr(extension And &HFF)
-    AddDataField(data, Len(Chr((extension And &HFF00) >> 8) & Chr(extension And &HFF)))
+    AddDataField(data, Len(data))
     '
     '   Parámetros variables (Aquí está la variabilidad de los datos)
     '
@@ -1011,7 +993,7 @@ Module FiscalPrinter
   ''' buffer is freed before returning.
   ''' </summary>
   Private Function ObtenerCampoSalida_TipoString(ByVal numero_campo_salida As Integer, ByRef respuesta As String) As Integer
-    Dim retval As String
+    Dim retval As Integer
     Dim piUnmanagedString As IntPtr
     Dim output_buffer_final_length As Integer
     '
@@ -1019,10 +1001,10 @@ Module FiscalPrinter
     retval = ObtenerRespuestaExtendida(numero_campo_salida, piUnmanagedString, 65536, output_buffer_final_length)
     respuesta = System.Runtime.InteropServices.Marshal.PtrToStringAnsi(piUnmanagedString, output_buffer_final_length)
     System.Runtime.InteropServices.Marshal.FreeHGlobal(piUnmanagedString)
-    Return CInt(retval)
+    Return retval
   End Function
   Private Function ObtenerCampoSalida_TipoBuffer(ByVal numero_campo_salida As Integer, ByRef respuesta As Byte()) As Integer
-    Dim retval As String
+    Dim retval As Integer
     Dim piUnmanagedBuffer As IntPtr
     Dim output_buffer_final_length As Integer
     '
@@ -1030,17 +1012,14 @@ Module FiscalPrinter
     retval = ObtenerRespuestaExtendida(numero_campo_salida, piUnmanagedBuffer, 65536, output_buffer_final_length)
     System.Runtime.InteropServices.Marshal.Copy(piUnmanagedBuffer, respuesta, 0, output_buffer_final_length)
     System.Runtime.InteropServices.Marshal.FreeHGlobal(piUnmanagedBuffer)
-    Return CInt(retval)
+    Return retval
   End Function
   ''' <summary>
   ''' Overloads the declared DLL procedure of the same name by argument count. One-argument calls
   ''' resolve here and read through ObtenerRespuestaExtendida.
   ''' </summary>
   Private Function GetExtraField(ByVal FieldNum As Integer) As String
-    Dim s As String
-    '
-    s = GetExtraFieldString(FieldNum)
-    Return s
+    Return GetExtraFieldString(FieldNum)
   End Function
   ''' <summary>
   ''' Convert.ToUInt32 throws FormatException on an empty or non-numeric field and OverflowException
@@ -1149,14 +1128,6 @@ Module FiscalPrinter
   ''' True.
   ''' </summary>
   Private Function IsBitChanged(ByVal OldValue As Integer, ByVal NewValue As Integer, ByVal Mask As Integer) As Boolean
-    Dim v1 As Integer
-    Dim v2 As Integer
-    Dim Xor_v As Integer
-    Dim v3 As Boolean
-    v1 = OldValue And Mask
-    v2 = NewValue And Mask
-    Xor_v = v1 Xor v2
-    v3 = Xor_v <> 0
     If ((OldValue And Mask) Xor (NewValue And Mask)) Then
       Return True
     End If
@@ -1298,10 +1269,9 @@ Module FiscalPrinter
 #End Region
 #Region "Press-button: AUDIT"
   Public Sub AuditGeneral()
-    ' This local Boolean shadows the module's ReturnCode inside this method.
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("ImprimirAuditoria()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("ImprimirAuditoria()")
+    If started = False Then
       Exit Sub
     End If
     Try
@@ -1615,21 +1585,21 @@ Module FiscalPrinter
     '   Probar cargar un certificado
     '
     Dim rc As Boolean = True
-    Dim byte_str As UInt16 = 0
+    Dim extension As UInt16 = 0
     Try
       If (cert_type.ToLower.Trim = "cf") Then
-        byte_str = 0
+        extension = 0
       ElseIf (cert_type.ToLower.Trim = "cc") Then
-        byte_str = 4
+        extension = 4
       ElseIf (cert_type.ToLower.Trim = "ssl_comm") Then
-        byte_str = 8
+        extension = 8
       Else
         Return False
       End If
       '
       '   Pedido de solicitud de certificado
       '
-      rc = Send(1078, byte_str)
+      rc = Send(1078, extension)
       If rc = False Then
         Return False
       End If
@@ -1813,7 +1783,6 @@ Module FiscalPrinter
     Dim count As Integer
     For count = 1 To 10
       Dim newZ As Integer = 0
-      Dim snewZ As String = ""
       '
       newZ = GetIntExtraField(count)
       If newZ > maxZ Then
@@ -1952,26 +1921,26 @@ Module FiscalPrinter
   ''' </summary>
   Public Sub SetVATType(ByVal VATType As Integer)
     '   Data field 1  Pb Responsability Ar:0 Tax payer responsability
-    Dim SolutionTributaria As String
-    Dim SubSolutionTributaria As String = ""
+    Dim Responsabilidad As String
+    Dim SubResponsabilidad As String = ""
     Select Case VATType
       Case 0
-        SolutionTributaria = "I"
-        SubSolutionTributaria = "0"
+        Responsabilidad = "I"
+        SubResponsabilidad = "0"
       Case 1
-        SolutionTributaria = "I"
-        SubSolutionTributaria = "1"
+        Responsabilidad = "I"
+        SubResponsabilidad = "1"
       Case 2
-        SolutionTributaria = "I"
-        SubSolutionTributaria = "2"
+        Responsabilidad = "I"
+        SubResponsabilidad = "2"
       Case 3
-        SolutionTributaria = "N"
+        Responsabilidad = "N"
       Case 4
-        SolutionTributaria = "M"
+        Responsabilidad = "M"
       Case 5
-        SolutionTributaria = "E"
+        Responsabilidad = "E"
       Case 6
-        SolutionTributaria = "T"
+        Responsabilidad = "T"
       Case Else
         MessageToShowTitle = "Responsabilidad ante el IVA"
         MessageToShowBody = "Debe seleccionar algún tipo de Responsabilidad frente al IVA"
@@ -1980,11 +1949,11 @@ Module FiscalPrinter
     End Select
     Select Case FiscalPrinterVersion
       Case EnumFiscalPrinterVersion.Ceres
-        Send(&H504, 0, SolutionTributaria, SubSolutionTributaria)
+        Send(&H504, 0, Responsabilidad, SubResponsabilidad)
       Case EnumFiscalPrinterVersion.Vesta
-        Send(&H504, 0, SolutionTributaria, SubSolutionTributaria)
+        Send(&H504, 0, Responsabilidad, SubResponsabilidad)
       Case Else
-        Send(&H504, 0, SolutionTributaria, SubSolutionTributaria, "", "", "")
+        Send(&H504, 0, Responsabilidad, SubResponsabilidad, "", "", "")
     End Select
   End Sub
   ''' <summary>
@@ -1992,7 +1961,7 @@ Module FiscalPrinter
   ''' numbers used in SetTckPref are separate lists, so moving an option means changing both.
   ''' </summary>
   Public Sub GetTckPref(ByRef TotalPaidNChange As Boolean, ByRef LFatHT As Boolean, ByRef FinalCons As Boolean, ByRef CommercialAddress As Boolean, ByRef FantasyName As Boolean, ByRef IIBB As Boolean, ByRef Logo As Boolean, ByRef AutoPay As Boolean, ByRef LFatTotal As Boolean, ByRef UnitaryQty As Boolean, ByRef QR As Boolean, ByRef AutoPayDesc As String, ByRef AutoPayID As Integer)
-    Dim temp As String
+    Dim AutoPayCode As String
     '030        0xA09            Get Ticket preferences                                 R           Flags 14
     '   Flags	     Id	Meaning
     '	              0x0000	Total amount to be paid and change
@@ -2064,47 +2033,47 @@ Module FiscalPrinter
     '	+-----+------+---------+-----------------------------------+
     '
     Send(&HA09, 0)
-    TotalPaidNChange = GetBoolExtraField(&H1)
-    LFatHT = GetBoolExtraField(&H3)
+    TotalPaidNChange = GetBoolExtraField(1)
+    LFatHT = GetBoolExtraField(3)
     FinalCons = GetBoolExtraField(5)
     CommercialAddress = GetBoolExtraField(7)
     FantasyName = GetBoolExtraField(8)
     IIBB = GetBoolExtraField(9)
-    Logo = GetBoolExtraField(&HB)
-    AutoPay = GetBoolExtraField(&HC)
-    LFatTotal = GetBoolExtraField(&HD)
-    UnitaryQty = GetBoolExtraField(&HE)
-    QR = GetBoolExtraField(&H11)
+    Logo = GetBoolExtraField(11)
+    AutoPay = GetBoolExtraField(12)
+    LFatTotal = GetBoolExtraField(13)
+    UnitaryQty = GetBoolExtraField(14)
+    QR = GetBoolExtraField(17)
 
     AutoPayDesc = ConvertRichTextToString(GetExtraField(18))
-    temp = GetIntExtraField(19)
-    ' temp is text compared with numeric constants, which Visual Basic compares as numbers. A code
-    ' not in the list leaves AutoPayID as the caller passed it.
-    If (temp = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO) Then
+    AutoPayCode = GetIntExtraField(19)
+    ' AutoPayCode is text compared with numeric constants, which Visual Basic compares as
+    ' numbers. A code not in the list leaves AutoPayID as the caller passed it.
+    If (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO) Then
       AutoPayID = 0
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE) Then
       AutoPayID = 1
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO) Then
       AutoPayID = 2
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO) Then
       AutoPayID = 3
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE) Then
       AutoPayID = 4
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO) Then
       AutoPayID = 5
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE) Then
       AutoPayID = 6
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO) Then
       AutoPayID = 7
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO) Then
       AutoPayID = 8
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TICKET) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TICKET) Then
       AutoPayID = 9
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA) Then
       AutoPayID = 10
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA) Then
       AutoPayID = 11
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS) Then
       AutoPayID = 12
     Else
     End If
@@ -2126,7 +2095,7 @@ Module FiscalPrinter
   ''' </summary>
   Public Sub SetTckPref(ByVal TotalPaidNChange As Boolean, ByVal LFatHT As Boolean, ByVal FinalCons As Boolean, ByVal CommercialAddress As Boolean, ByVal FantasyName As Boolean, ByVal IIBB As Boolean, ByVal Logo As Boolean, ByVal AutoPay As Boolean, ByVal LFatTotal As Boolean, ByVal UnitaryQty As Boolean, ByVal QR As Boolean, ByVal AutoPayDesc As String, ByVal AutoPayID As Integer)
     Dim StrMask As UInt16 = 0
-    Dim tmp As String
+    Dim AutoPayCode As String
 
     '030        0xA08            Set Ticket preferences                                 RW          Flags 14
     '   Flags	     Id	Meaning
@@ -2166,39 +2135,39 @@ Module FiscalPrinter
     SetBoolMask(StrMask, QR, 14)
     Select Case AutoPayID
       Case 0
-        ' tmp is a String, so the constant is sent as decimal text, for example "8" for
+        ' AutoPayCode is a String, so the constant is sent as decimal text, for example "8" for
         ' AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO.
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO
       Case 1
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE
       Case 2
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO
       Case 3
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO
       Case 4
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE
       Case 5
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO
       Case 6
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE
       Case 7
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO
       Case 8
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO
       Case 9
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TICKET
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TICKET
       Case 10
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA
       Case 11
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA
       Case 12
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS
       Case Else
-        tmp = ""
+        AutoPayCode = ""
     End Select
 
     '030        0xA08            Set Ticket preferences                                 RW          Flags 14            Add Extra Fields 2
-    Send(&HA08, StrMask, ConvertStringToRichText(AutoPayDesc), tmp)
+    Send(&HA08, StrMask, ConvertStringToRichText(AutoPayDesc), AutoPayCode)
   End Sub
   ''' <summary>
   ''' Same layout as SetTckPref for &amp;HB08. The two bits this document type lacks are left at 0.
@@ -2206,7 +2175,7 @@ Module FiscalPrinter
   Public Sub SetTckInvPref(ByVal TotalPaidNChange As Boolean, ByVal LFatHT As Boolean, ByVal CommercialAddress As Boolean, ByVal FantasyName As Boolean, ByVal IIBB As Boolean, ByVal Logo As Boolean, ByVal AutoPay As Boolean, ByVal LFatTotal As Boolean, ByVal QR As Boolean, ByVal AutoPayDesc As String, ByVal AutoPayID As Integer)
     '031        0xB08            Set Ticket Invoice A/ Debit Note A (Fiscal card) preferences     RW          Flags 13  Add Extra Fields 2
     Dim StrMask As UInt16 = 0
-    Dim tmp As String
+    Dim AutoPayCode As String
     '
     '   Flags	     Id	Meaning
     '	              0x0000	Total amount to be paid and change
@@ -2234,49 +2203,49 @@ Module FiscalPrinter
     SetBoolMask(StrMask, CommercialAddress, 6)
     SetBoolMask(StrMask, FantasyName, 7)
     SetBoolMask(StrMask, IIBB, 8)
-    SetBoolMask(StrMask, Logo, &HA)
-    SetBoolMask(StrMask, AutoPay, &HB)
-    SetBoolMask(StrMask, LFatTotal, &HC)
+    SetBoolMask(StrMask, Logo, 10)
+    SetBoolMask(StrMask, AutoPay, 11)
+    SetBoolMask(StrMask, LFatTotal, 12)
     'Bit 13 no soportado en facturas A y derivados
-    SetBoolMask(StrMask, QR, &HE)
+    SetBoolMask(StrMask, QR, 14)
     Select Case AutoPayID
       Case 0
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO
       Case 1
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE
       Case 2
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO
       Case 3
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO
       Case 4
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE
       Case 5
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO
       Case 6
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE
       Case 7
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO
       Case 8
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO
       Case 9
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TICKET
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TICKET
       Case 10
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA
       Case 11
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA
       Case 12
-        tmp = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS
+        AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS
       Case Else
-        tmp = ""
+        AutoPayCode = ""
     End Select
     'Set Ticket Invoice A/ Debit Note A (Fiscal card) preferences	RW          Flags 13  Add Extra Fields 2
-    Send(&HB08, StrMask, ConvertStringToRichText(AutoPayDesc), tmp)
+    Send(&HB08, StrMask, ConvertStringToRichText(AutoPayDesc), AutoPayCode)
   End Sub
   ''' <summary>
   ''' Same scheme as GetTckPref for &amp;HB09, without the final-consumer and unit-quantity options.
   ''' </summary>
   Public Sub GetTckInvPref(ByRef TotalPaidNChange As Boolean, ByRef LFatHT As Boolean, ByRef CommercialAddress As Boolean, ByRef FantasyName As Boolean, ByRef IIBB As Boolean, ByRef Logo As Boolean, ByRef AutoPay As Boolean, ByRef LFatTotal As Boolean, ByRef QR As Boolean, ByRef AutoPayDesc As String, ByRef AutoPayID As Integer)
-    Dim temp As String
+    Dim AutoPayCode As String
     '031        0xB09            Get Ticket Invoice A/ Debit Note A (Fiscal card) preferences        R           Flags 13
     '   Flags	     Id	Meaning
     '	              0x0000	Total amount to be paid and change
@@ -2303,37 +2272,37 @@ Module FiscalPrinter
     CommercialAddress = GetBoolExtraField(7)
     FantasyName = GetBoolExtraField(8)
     IIBB = GetBoolExtraField(9)
-    Logo = GetBoolExtraField(&HB)
-    AutoPay = GetBoolExtraField(&HC)
-    LFatTotal = GetBoolExtraField(&HD)
-    QR = GetBoolExtraField(&H11)
+    Logo = GetBoolExtraField(11)
+    AutoPay = GetBoolExtraField(12)
+    LFatTotal = GetBoolExtraField(13)
+    QR = GetBoolExtraField(17)
     AutoPayDesc = ConvertRichTextToString(GetExtraField(18))
-    temp = GetIntExtraField(19)
-    If (temp = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO) Then
+    AutoPayCode = GetIntExtraField(19)
+    If (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_EFECTIVO) Then
       AutoPayID = 0
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CUENTA_CORRIENTE) Then
       AutoPayID = 1
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_CREDITO) Then
       AutoPayID = 2
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TARJETA_DE_DEBITO) Then
       AutoPayID = 3
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_CHEQUE) Then
       AutoPayID = 4
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_DEPOSITO) Then
       AutoPayID = 5
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_ENDOSO_DE_CHEQUE) Then
       AutoPayID = 6
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_FACTURA_DE_CREDITO) Then
       AutoPayID = 7
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_PAGO_CONTRA_REEMBOLSO) Then
       AutoPayID = 8
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TICKET) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TICKET) Then
       AutoPayID = 9
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_BANCARIA) Then
       AutoPayID = 10
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_TRANSFERENCIA_NO_BANCARIA) Then
       AutoPayID = 11
-    ElseIf (temp = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS) Then
+    ElseIf (AutoPayCode = AFIP_CODIGO_FORMA_DE_PAGO_OTROS_MEDIOS) Then
       AutoPayID = 12
     Else
     End If
@@ -2361,9 +2330,9 @@ Module FiscalPrinter
     SetBoolMask(StrMask, CommercialAddress, 6)
     SetBoolMask(StrMask, FantasyName, 7)
     SetBoolMask(StrMask, IIBB, 8)
-    SetBoolMask(StrMask, Logo, &HA)
-    SetBoolMask(StrMask, LFatTotal, &HC)
-    SetBoolMask(StrMask, QR, &HE)
+    SetBoolMask(StrMask, Logo, 10)
+    SetBoolMask(StrMask, LFatTotal, 12)
+    SetBoolMask(StrMask, QR, 14)
     Send(&HD08, StrMask)
   End Sub
   Public Sub GetCrdNotePref(ByRef LFatHT As Boolean, ByRef CommercialAddress As Boolean, ByRef FantasyName As Boolean, ByRef IIBB As Boolean, ByRef Logo As Boolean, ByRef LFatTotal As Boolean, ByRef QR As Boolean)
@@ -2373,9 +2342,9 @@ Module FiscalPrinter
     CommercialAddress = GetBoolExtraField(7)
     FantasyName = GetBoolExtraField(8)
     IIBB = GetBoolExtraField(9)
-    Logo = GetBoolExtraField(&HB)
-    LFatTotal = GetBoolExtraField(&HD)
-    QR = GetBoolExtraField(&H11)
+    Logo = GetBoolExtraField(11)
+    LFatTotal = GetBoolExtraField(13)
+    QR = GetBoolExtraField(17)
   End Sub
   Public Sub SetDNFPref(ByVal FiscalName As Boolean, ByVal POSNum As Boolean, ByVal FantasyName As Boolean, ByVal IIBB As Boolean, ByVal StartActivity As Boolean, ByVal Logo As Boolean, ByVal CommercialAddress As Boolean, ByVal FiscalData As Boolean)
     Dim StrMask As UInt16 = 0
@@ -2397,14 +2366,14 @@ Module FiscalPrinter
     '	  c	    0x0800	 Print the Address
     '	      	0x0000 	No print the fiscal data
     '	   f	0x1000	 Print the fiscal data
-    SetBoolMask(StrMask, FiscalName, &H2)
-    SetBoolMask(StrMask, POSNum, &H3)
+    SetBoolMask(StrMask, FiscalName, 2)
+    SetBoolMask(StrMask, POSNum, 3)
     SetBoolMask(StrMask, FantasyName, 7)
     SetBoolMask(StrMask, IIBB, 8)
     SetBoolMask(StrMask, StartActivity, 9)
-    SetBoolMask(StrMask, Logo, &HA)
-    SetBoolMask(StrMask, CommercialAddress, &HB)
-    SetBoolMask(StrMask, FiscalData, &HC)
+    SetBoolMask(StrMask, Logo, 10)
+    SetBoolMask(StrMask, CommercialAddress, 11)
+    SetBoolMask(StrMask, FiscalData, 12)
     Send(&HE08, StrMask)
   End Sub
   Public Sub GetDNFPref(ByRef FiscalName As Boolean, ByRef POSNum As Boolean, ByRef FantasyName As Boolean, ByRef IIBB As Boolean, ByRef StartActivity As Boolean, ByRef Logo As Boolean, ByRef CommercialAddress As Boolean, ByRef FiscalData As Boolean)
@@ -2414,10 +2383,10 @@ Module FiscalPrinter
     POSNum = GetBoolExtraField(4)
     FantasyName = GetBoolExtraField(8)
     IIBB = GetBoolExtraField(9)
-    StartActivity = GetBoolExtraField(&HA)
-    Logo = GetBoolExtraField(&HB)
-    CommercialAddress = GetBoolExtraField(&HC)
-    FiscalData = GetBoolExtraField(&HD)
+    StartActivity = GetBoolExtraField(10)
+    Logo = GetBoolExtraField(11)
+    CommercialAddress = GetBoolExtraField(12)
+    FiscalData = GetBoolExtraField(13)
   End Sub
   Public Sub SetDNFHPref(ByVal PayDetails As Boolean, ByVal LFatTrailers As Boolean, ByVal FantasyName As Boolean, ByVal Logo As Boolean, ByVal LFatTotal As Boolean, ByVal QR As Boolean)
     Dim StrMask As UInt16 = 0
@@ -2436,11 +2405,11 @@ Module FiscalPrinter
     '	        0x0000	No print QR code
     '	G      	0x0800	Print QR code
     SetBoolMask(StrMask, PayDetails, 0)
-    SetBoolMask(StrMask, LFatTrailers, &H2)
+    SetBoolMask(StrMask, LFatTrailers, 2)
     SetBoolMask(StrMask, FantasyName, 7)
-    SetBoolMask(StrMask, Logo, &HA)
-    SetBoolMask(StrMask, LFatTotal, &HC)
-    SetBoolMask(StrMask, QR, &HE)
+    SetBoolMask(StrMask, Logo, 10)
+    SetBoolMask(StrMask, LFatTotal, 12)
+    SetBoolMask(StrMask, QR, 14)
     Send(&H1008, StrMask)
   End Sub
   Public Sub GetDNFHPref(ByRef PayDetails As Boolean, ByRef LFatTrailers As Boolean, ByRef FantasyName As Boolean, ByRef Logo As Boolean, ByRef LFatTotal As Boolean, ByRef QR As Boolean)
@@ -2449,17 +2418,17 @@ Module FiscalPrinter
     PayDetails = GetBoolExtraField(1)
     LFatTrailers = GetBoolExtraField(3)
     FantasyName = GetBoolExtraField(8)
-    Logo = GetBoolExtraField(&HB)
-    LFatTotal = GetBoolExtraField(&HD)
-    QR = GetBoolExtraField(&H11)
+    Logo = GetBoolExtraField(11)
+    LFatTotal = GetBoolExtraField(13)
+    QR = GetBoolExtraField(17)
   End Sub
   Public Sub SetShopLine(ByVal LineNum As UInt16, ByVal Line As String)
     '025  0x50E  Set shop lines                                           RW    Flags 1
     '     Flags Key     Type     Access Values
     '     Field 1 Lin     string   RW     Text to print
-    Dim temp As String = GetShopLine(LineNum)
+    Dim CurrentLine As String = GetShopLine(LineNum)
 
-    If (temp = Line) Then
+    If (CurrentLine = Line) Then
       Main.txtStatus.Text = "Saltear línea de establecimiento sin cambios."
       Return
     End If
@@ -2480,7 +2449,7 @@ Module FiscalPrinter
   ''' </summary>
   Private Function ReturnCodeHex() As String
     Dim sReturnCodeHex As String = ""
-    If ReturnCodeDll > 65535 Then
+    If ReturnCodeDll > UInt16.MaxValue Then
       sReturnCodeHex = Hex(ReturnCodeDll).PadLeft(8, "0")
     Else
       sReturnCodeHex = Hex(ReturnCode).PadLeft(8, "0")
@@ -2501,12 +2470,11 @@ Module FiscalPrinter
     '
     '   Test si el error es de la DLL (Código Mayor a 65535) o es de la impresora (Código entre 0 y 65535)
     '
-    If ReturnCodeDll > 65535 Then
+    If ReturnCodeDll > UInt16.MaxValue Then
 
       Dim retval As Integer = 0
-      Dim respuesta As New System.Text.StringBuilder(500)
-      retval = ConsultarDescripcionDeError(ReturnCodeDll, respuesta, 500)
-      sReturnCode = respuesta.ToString
+      Dim respuesta As New System.Text.StringBuilder(MAX_DESCRIPTION)
+      retval = ConsultarDescripcionDeError(ReturnCodeDll, respuesta, MAX_DESCRIPTION)
       sReturnCode = respuesta.ToString
       '
       ' Error de DLL
@@ -2515,7 +2483,7 @@ Module FiscalPrinter
       '
       ' Error de la PRT
       '
-      Select Case Convert.ToUInt16(ReturnCode)
+      Select Case ReturnCode
         '
         '   Errores generales
         '
@@ -3008,9 +2976,9 @@ Module FiscalPrinter
   End Sub
 #Region "Press-button: LOGO LOAD"
   Public Sub LogoLoad(ByVal nombre_archivo As String)
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("CargarLogo()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("CargarLogo()")
+    If started = False Then
       Exit Sub
     End If
     '
@@ -3039,18 +3007,18 @@ Module FiscalPrinter
 #End Region
 #Region "Press-button: LOGO DELETE"
   Public Sub LogoDelete()
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("EliminarLogo()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("EliminarLogo()")
+    If started = False Then
       Exit Sub
     End If
     '
-    EnviarComandoThread = New System.Threading.Thread(AddressOf ElimiarLogoUsuarioThreadSegundoPlano)
+    EnviarComandoThread = New System.Threading.Thread(AddressOf EliminarLogoUsuarioThreadSegundoPlano)
     EnviarComandoThread.IsBackground = True
     EnviarComandoThread.Start()
     DLLGuiEnd()
   End Sub
-  Private Sub ElimiarLogoUsuarioThreadSegundoPlano()
+  Private Sub EliminarLogoUsuarioThreadSegundoPlano()
     'EXPORTA DLL
     'extern "C" INTERFACE_API int EliminarLogo();
     Dim dll_error As Integer = 0
@@ -3073,9 +3041,9 @@ Module FiscalPrinter
   ''' the next call overwrites.
   ''' </summary>
   Public Sub Descargar(ByVal inicial As Integer, ByVal final As Integer, ByVal ruta As String)
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("Descargar()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("Descargar()")
+    If started = False Then
       Exit Sub
     End If
     '
@@ -3109,9 +3077,9 @@ Module FiscalPrinter
 #End Region
 #Region "Press-button: DOWNLOAD FIRST PENDING"
   Public Sub DescargarElPrimerPeriodoPendiente(ByVal ruta As String)
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("DescargarPeriodoPendiente()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("DescargarPeriodoPendiente()")
+    If started = False Then
       Exit Sub
     End If
     DescargarRuta = ruta
@@ -3142,9 +3110,9 @@ Module FiscalPrinter
   Public Function ConsultarFechaDeLaPrimerJornadaPendiente() As String
     'EXPORTA DLL
     'INTERFACE_API int ConsultarFechaPrimerJornadaPendiente(char* respuesta_fecha_pendiente, int respuesta_fecha_pendiente_largo_maximo);
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("ConsultarFechaPrimerJornadaPendiente()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("ConsultarFechaPrimerJornadaPendiente()")
+    If started = False Then
       Return ""
     End If
     '
@@ -3183,9 +3151,9 @@ Module FiscalPrinter
   Public Sub ConfirmarDescargaHechaHasta(ByVal hasta As String)
     'EXPORTA DLL
     'extern "C" INTERFACE_API int ConfirmarDescarga(const char* hasta)
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("ConfimarDescarga()")
-    If ReturnCode = False Then
+    Dim started As Boolean = False
+    started = DLLGuiStart("ConfimarDescarga()")
+    If started = False Then
       Exit Sub
     End If
     '
@@ -3330,9 +3298,8 @@ Module FiscalPrinter
     '   La rutina fuerza el estado online de la libreria
     '
     Try
-      r = ConsultarEstado(ID_ESTADO_CONEXION, estado_local)
+      r = ConsultarEstado(ESTADO_CONEXION, estado_local)
     Catch ex As Exception
-      Dim ex_type As Type = ex.GetType()
 
       If ex.GetType().FullName = "System.DllNotFoundException" Then
         MessageDLLNotFound()
@@ -3471,13 +3438,13 @@ Module FiscalPrinter
     '   Flags     Id  Meaning
     '		      0x0000 Line feed based on 1 byte (1 to 255)
     '   Field 1	Int8	W	Empty char count to print
-    Dim ReturnCode As Boolean = False
+    Dim started As Boolean = False
     Try
       ' The label repeats the command text built in LineFeedThreadSegundoPlano; 3 lines go as
       ' "0701|0000|3".
-      ReturnCode = DLLGuiStart("EnviarComando(0701|0000|" & cantidad_de_lineas.ToString.Trim & ")")
+      started = DLLGuiStart("EnviarComando(0701|0000|" & cantidad_de_lineas.ToString.Trim & ")")
       '
-      If ReturnCode = False Then
+      If started = False Then
         Exit Sub
       End If
       '
@@ -3509,10 +3476,10 @@ Module FiscalPrinter
     '   Flags	 Id	    Meaning
     '	0x0000	'F' mode, i.e., total cut
     '	0x0001	'P' mode, i.e., single hand cut
-    Dim ReturnCode As Boolean = False
-    ReturnCode = DLLGuiStart("EnviarComando(0702|0000)")
+    Dim started As Boolean = False
+    started = DLLGuiStart("EnviarComando(0702|0000)")
     '
-    If ReturnCode = False Then
+    If started = False Then
       Exit Sub
     End If
     EnviarComandoThread = New System.Threading.Thread(AddressOf CutPaperThreadSegundoPlano)
@@ -3535,12 +3502,12 @@ Module FiscalPrinter
     '   Flags	     Id	    Meaning
     '	0x0000	Kick out to valid drawer
     '	0x0000	Kick out to first drawer
-    Dim ReturnCode As Boolean = False
+    Dim started As Boolean = False
     ' The label here and the command built in the worker both format extension as four hex digits;
     ' extension 1 gives "0707|0001".
-    ReturnCode = DLLGuiStart("EnviarComando(0707|" & String.Format("{0:X4}", extension) & ")")
+    started = DLLGuiStart("EnviarComando(0707|" & String.Format("{0:X4}", extension) & ")")
     '
-    If ReturnCode = False Then
+    If started = False Then
       Exit Sub
     End If
     Try
@@ -3617,9 +3584,8 @@ Module FiscalPrinter
     Dim rc As Boolean = True
     Dim lastpacket As Boolean = True
 
-    Dim reimprimir_integer As Integer = 0
     Dim actual As String = ""
-    rc = Send(1082, reimprimir_integer, tipo_certificado)
+    rc = Send(1082, 0, tipo_certificado)
     If rc = False Then
       Return ""
     End If
@@ -3692,7 +3658,7 @@ Module FiscalPrinter
   ''' SetVATType and GetSBF read.
   ''' </summary>
   Public Function ReportMachineInformation(Optional ByVal not_print As Boolean = False, Optional ByVal not_status_info As Boolean = False, Optional ByRef fp_version As EnumFiscalPrinterVersion = EnumFiscalPrinterVersion.None) As String
-    Dim counter As String = ""
+    Dim report As String = ""
     Dim rc As Boolean
     Dim flag As UInt16 = 1
     If not_print = True Then
@@ -3728,34 +3694,34 @@ Module FiscalPrinter
     ' Un Puro If para salir del metodo
     '
     If rc Then
-      counter = counter & " \par"
-      counter = counter & " \cf1 Nombre de la versión:\cf0                V: " + GetExtraField(3) + "." + GetExtraField(4).PadLeft(2, "0") + "  " + GetExtraField(1) + " \par"
-      counter = counter & " \par"
-      counter = counter & " \cf1 Versión de firmware (mayor):\cf0         " + GetExtraField(3) + " \par"
-      counter = counter & " \cf1 Versión de firmware (menor):\cf0         " + GetExtraField(4) + " \par"
-      counter = counter & " \cf1 Versión de firmware (compilación):\cf0   " + GetExtraField(5) + " \par"
-      counter = counter & " \par"
-      counter = counter & " \cf1 ID del País:\cf0                         " + GetExtraField(2) + " \par"
-      counter = counter & " \cf1 ID del mecanismo impresor:\cf0           " + GetExtraField(6) + " \par"
-      counter = counter & " \cf1 Nombre del mecanismo impresor:\cf0       " + GetExtraField(7) + " \par"
+      report = report & " \par"
+      report = report & " \cf1 Nombre de la versión:\cf0                V: " + GetExtraField(3) + "." + GetExtraField(4).PadLeft(2, "0") + "  " + GetExtraField(1) + " \par"
+      report = report & " \par"
+      report = report & " \cf1 Versión de firmware (mayor):\cf0         " + GetExtraField(3) + " \par"
+      report = report & " \cf1 Versión de firmware (menor):\cf0         " + GetExtraField(4) + " \par"
+      report = report & " \cf1 Versión de firmware (compilación):\cf0   " + GetExtraField(5) + " \par"
+      report = report & " \par"
+      report = report & " \cf1 ID del País:\cf0                         " + GetExtraField(2) + " \par"
+      report = report & " \cf1 ID del mecanismo impresor:\cf0           " + GetExtraField(6) + " \par"
+      report = report & " \cf1 Nombre del mecanismo impresor:\cf0       " + GetExtraField(7) + " \par"
       FiscalPrinterVersion = _get_fp_version(GetExtraField(1), GetExtraField(3), GetExtraField(4))
       fp_version = FiscalPrinterVersion
     End If
-    Return counter
+    Return report
   End Function
   Public Function ReportMachineDateTime(Optional ByVal not_print As Boolean = False, Optional ByVal not_status_info As Boolean = False) As String
-    Dim counter As String = ""
-    Dim v1 As String = ""
-    Dim v2 As String = ""
+    Dim report As String = ""
+    Dim fecha As String = ""
+    Dim hora As String = ""
 
     If not_status_info = True Then
       AfterCommandShowInfoCallback = False
     End If
-    ObtenerFechaHora(v1, v2)
-    counter = counter & " \par"
-    counter = counter & " \cf1 Fecha:\cf0  " & v1 & " \par"
-    counter = counter & " \cf1 Hora:\cf0   " & v2 & " \par"
-    Return counter
+    ObtenerFechaHora(fecha, hora)
+    report = report & " \par"
+    report = report & " \cf1 Fecha:\cf0  " & fecha & " \par"
+    report = report & " \cf1 Hora:\cf0   " & hora & " \par"
+    Return report
   End Function
 #End Region
   ''' <summary>
@@ -3763,20 +3729,20 @@ Module FiscalPrinter
   ''' AfterCommandShowInfoCallback back to True after each command. Any exception returns "".
   ''' </summary>
   Public Function ReportZQtyAndRemaining(Optional ByVal not_status_info As Boolean = False) As String
-    Dim counter As String = ""
-    Dim v2 As String = ""
-    Dim v3 As String = ""
+    Dim report As String = ""
+    Dim ultimo_cierre_z As String = ""
+    Dim cierres_z_disponibles As String = ""
     Try
       If not_status_info = True Then
         AfterCommandShowInfoCallback = False
       End If
-      ObtenerUltimoCierreZdeFMM(v2)
-      ObtenerRemanenteCierreZdeFMM(v3)
-      counter = counter & " \par"
-      counter = counter & " \cf1 Último Cierre Z emitido:\cf0  " & v2 & " \par"
-      counter = counter & " \cf1 Cantidad disponible de Cierres Z:\cf0  " & v3 & " \par"
+      ObtenerUltimoCierreZdeFMM(ultimo_cierre_z)
+      ObtenerRemanenteCierreZdeFMM(cierres_z_disponibles)
+      report = report & " \par"
+      report = report & " \cf1 Último Cierre Z emitido:\cf0  " & ultimo_cierre_z & " \par"
+      report = report & " \cf1 Cantidad disponible de Cierres Z:\cf0  " & cierres_z_disponibles & " \par"
 
-      Return counter
+      Return report
     Catch
       Return ""
     End Try
@@ -3788,25 +3754,25 @@ Module FiscalPrinter
   ''' covers only the first of them.
   ''' </summary>
   Public Function DownloadsQtyAndFiscalizationQty(Optional ByVal not_status_info As Boolean = False) As String
-    Dim counter As String = ""
-    Dim v2 As String = ""
-    Dim v3 As String = ""
-    Dim v4 As String = ""
-    Dim v5 As String = ""
+    Dim report As String = ""
+    Dim descargas As String = ""
+    Dim cierres_z As String = ""
+    Dim altas As String = ""
+    Dim bajas As String = ""
 
     Try
       If not_status_info = True Then
         AfterCommandShowInfoCallback = False
       End If
-      ObtenerCantidadCierreZHistorica(v3)
-      ObtenerCantidadDescargasHistoricas(v2)
-      ObtenerCantidadBajasAltasFiscalesHistoricas(v5, v4)
-      counter = counter & " \par"
-      counter = counter & " \cf1 Histórico de Cierres Z:\cf0  " & v3 & " \par"
-      counter = counter & " \cf1 Histórico altas/bajas fiscales:\cf0  " & v4 & " / " & v5 & " \par"
-      counter = counter & " \cf1 Histórico de descargas de reportes:\cf0  " & v2 & " \par"
+      ObtenerCantidadCierreZHistorica(cierres_z)
+      ObtenerCantidadDescargasHistoricas(descargas)
+      ObtenerCantidadBajasAltasFiscalesHistoricas(bajas, altas)
+      report = report & " \par"
+      report = report & " \cf1 Histórico de Cierres Z:\cf0  " & cierres_z & " \par"
+      report = report & " \cf1 Histórico altas/bajas fiscales:\cf0  " & altas & " / " & bajas & " \par"
+      report = report & " \cf1 Histórico de descargas de reportes:\cf0  " & descargas & " \par"
 
-      Return counter
+      Return report
     Catch
       Return ""
     End Try
@@ -3938,7 +3904,7 @@ Module FiscalPrinter
   Public Function ReportSerialization(Optional ByVal not_print As Boolean = False, Optional ByVal not_status_info As Boolean = False, Optional ByRef serial_number As String = "") As String
     '
     Dim rc As Boolean
-    Dim counter As String = ""
+    Dim report As String = ""
     Dim flag As UInt16 = 1
     If not_print = True Then
       flag = 0
@@ -3957,10 +3923,10 @@ Module FiscalPrinter
     '
     If rc Then
       serial_number = GetExtraField(1)
-      counter = counter & " \par"
-      counter = counter & " \cf1 Número de serie:\cf0  " & serial_number & " \par"
-      counter = counter & " \cf1 Fecha de serialización:\cf0  " & ReporteFiscalizationStringFormatearAfecha(GetExtraField(2)) & " \par"
-      Return counter
+      report = report & " \par"
+      report = report & " \cf1 Número de serie:\cf0  " & serial_number & " \par"
+      report = report & " \cf1 Fecha de serialización:\cf0  " & ReporteFiscalizationStringFormatearAfecha(GetExtraField(2)) & " \par"
+      Return report
     Else
       Return ""
     End If
@@ -3972,7 +3938,7 @@ Module FiscalPrinter
   ''' </summary>
   Public Function ReportFiscalization(Optional ByVal not_print As Boolean = False, Optional ByVal not_status_info As Boolean = False) As String
     Dim rc As Boolean
-    Dim counter As String = ""
+    Dim report As String = ""
     Dim flag As UInt16 = 1
     If not_print = True Then
       flag = 0
@@ -3999,15 +3965,15 @@ Module FiscalPrinter
     ' Un Puro If para salir del metodo
     '
     If rc Then
-      counter = counter & " \par"
-      counter = counter & " \cf1 Razón social:\cf0  " & GetExtraField(1) & " \par"
-      counter = counter & " \cf1 Número de CUIT:\cf0  " & ReporteFiscalizationStringFormatearAcuit(GetExtraField(2)) & " \par"
-      counter = counter & " \cf1 Número de caja:\cf0  " & GetExtraField(3) & " \par \par"
-      counter = counter & " \cf1 Responsabilidad ante el IVA:\cf0  " & ReporteFiscalizationStringFormatearAresponsabilidad(GetExtraField(4)) & " " & " \i (" & GetExtraField(4) & ")\i0" & " " & " " & " \par"
-      counter = counter & " \cf1 Tipo de tique factura A:\cf0  " & ReporteFiscalizationStringFormatearAtipoTiqueFacturaA(GetExtraField(5)) & " " & " \i (" & GetExtraField(5) & ")\i0" & " " & " " & " \par"
-      counter = counter & " \cf1 Tasa de IVA estándar:\cf0  " & ReporteFiscalizationStringFormatearAtasaIVA(GetExtraField(6)) & "%" & " \par"
-      counter = counter & " \cf1 Fecha de fiscalización:\cf0  " & ReporteFiscalizationStringFormatearAfecha(GetExtraField(7)) & "" & ""
-      Return counter
+      report = report & " \par"
+      report = report & " \cf1 Razón social:\cf0  " & GetExtraField(1) & " \par"
+      report = report & " \cf1 Número de CUIT:\cf0  " & ReporteFiscalizationStringFormatearAcuit(GetExtraField(2)) & " \par"
+      report = report & " \cf1 Número de caja:\cf0  " & GetExtraField(3) & " \par \par"
+      report = report & " \cf1 Responsabilidad ante el IVA:\cf0  " & ReporteFiscalizationStringFormatearAresponsabilidad(GetExtraField(4)) & " " & " \i (" & GetExtraField(4) & ")\i0" & " " & " " & " \par"
+      report = report & " \cf1 Tipo de tique factura A:\cf0  " & ReporteFiscalizationStringFormatearAtipoTiqueFacturaA(GetExtraField(5)) & " " & " \i (" & GetExtraField(5) & ")\i0" & " " & " " & " \par"
+      report = report & " \cf1 Tasa de IVA estándar:\cf0  " & ReporteFiscalizationStringFormatearAtasaIVA(GetExtraField(6)) & "%" & " \par"
+      report = report & " \cf1 Fecha de fiscalización:\cf0  " & ReporteFiscalizationStringFormatearAfecha(GetExtraField(7)) & "" & ""
+      Return report
     Else
       Return ""
     End If
@@ -4021,7 +3987,7 @@ Module FiscalPrinter
   ''' <summary>
   ''' 2051 is &amp;H803, the command in the comment above. On success only a line break is returned.
   ''' </summary>
-  Public Function ReportJournalStus() As String
+  Public Function ReportJournalStatus() As String
     '  042      0x803 Get status Journal                                      R 		Flags 1 Add Extra Fields 4
     '   Flags	     Id	Meaning
     '	      0x0000	0x0000	Status of the Journal
@@ -4143,7 +4109,6 @@ Module FiscalPrinter
       End If
 
       dst = ExtendTasaIVA(dst)
-      Dim _len As Integer = dst.Length
       Return dst.Substring(0, 2) & "," & dst.Substring(2, 2)
     Catch ex As Exception
       Return ""
@@ -4201,7 +4166,6 @@ Module FiscalPrinter
     Try
       rc = ConsultarVersionDll(respuesta, MAX_ANSWER, mayor, menor)
     Catch ex As Exception
-      Dim ex_type As Type = ex.GetType()
 
       If ex.GetType().FullName = "System.DllNotFoundException" Then
         MessageDLLNotFound()
@@ -4295,7 +4259,7 @@ Module FiscalPrinter
   ''' the PC. Any date that fails to parse, including the RTC error text, counts as expired. The
   ''' range is inclusive: a today equal to date_to is not expired.
   ''' </summary>
-  Private Function _certificate_is_expired(ByVal date_from_str As String, ByVal date_to_str As String)
+  Private Function _certificate_is_expired(ByVal date_from_str As String, ByVal date_to_str As String) As Boolean
     'Primero tomar la fecha de hoy
     Dim rc_dd_mm_yyyy_today As String = ""
     Dim rc_hh_mm_ss_today As String = ""
