@@ -26,7 +26,7 @@ Public Class Config
         '------------ trato de abrir el puerto 
         connexionOK = False
         Try
-            connexionOK = FiscalPrinter.TryConnection(Me.cmbCommPort.Text.ToString(), n_selBaudRate)
+            connexionOK = FiscalPrinter.TryConnection(Me.cmbCommPort.Text, n_selBaudRate)
         Catch ex As Exception
             strError = ex.Message
         End Try
@@ -69,7 +69,7 @@ Public Class Config
         Dim CommPort As String
         Dim NewBaudrate As Integer
 
-        CommPort = Me.cmbCommPort.Text.ToString()
+        CommPort = Me.cmbCommPort.Text
         NewBaudrate = FiscalPrinter.SearchSerialBaudRate(CommPort)
 
         If NewBaudrate = -1 Then
@@ -103,13 +103,11 @@ Public Class Config
     End Sub
 
     Private Sub Config_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim BaseComUBS As Integer = 15
+        Dim DefaultPortCount As Integer = 15
         Dim CantidadPuertos As Integer = 0
         Dim n_aux As Integer = 0
         Dim i As Integer = 0
         Dim strCurrPort As String = ""
-
-        cmbCommPort.Items.Clear()
 
         'Pregunto al "sistema" cuales puertos RS232 tiene disponibles
         Dim strNombrePuerto As String
@@ -120,7 +118,7 @@ Public Class Config
         Next
 
         ' No ports, or none with a number above zero, gives the default of 15.
-        If CantidadPuertos <= 0 Then CantidadPuertos = BaseComUBS
+        If CantidadPuertos <= 0 Then CantidadPuertos = DefaultPortCount
 
         'Agrego la opción USB antes de los puertos RS232 y las opciones IP después
         cmbCommPort.Items.Clear()

@@ -14,9 +14,9 @@ Partial Public Class Main
     ''' </summary>
     Dim PrincipalTabCtrlName As String = PrincipalTabName & " (Ctrl + P)"
     Dim CancelLargeProcess As Boolean = False
-    Dim SatfMyDocumentsDirecotry As String = ""
-    Dim SatfMyDocumentsDirecotryLogos As String = ""
-    Dim SatfMyDocumentsDirecotryDownload As String = ""
+    Dim SatfMyDocumentsDirectory As String = ""
+    Dim SatfMyDocumentsDirectoryLogos As String = ""
+    Dim SatfMyDocumentsDirectoryDownload As String = ""
     Dim ShortCut_Key_Ctrl_MiliSeconds As Integer = 3000 'es cada tres segundos
     Dim ShortCut_Key_Ctrl_Active As Boolean = False
     Dim TabPageMainActive As Boolean = False

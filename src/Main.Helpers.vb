@@ -83,12 +83,12 @@ Partial Public Class Main
     ''' <summary>
     ''' This only covers the progress bar and tabs. The status texts are left untouched.
     ''' </summary>
-    Private Sub DisableButttonsOnCommand()
+    Private Sub DisableButtonsOnCommand()
         progressSendCommand.Style = ProgressBarStyle.Marquee
         TabControl1.Enabled = False
     End Sub
 
-    Private Sub EnableButttonsAfterCommand()
+    Private Sub EnableButtonsAfterCommand()
         progressSendCommand.Style = ProgressBarStyle.Continuous
         TabControl1.Enabled = True
     End Sub
@@ -105,7 +105,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub VerRegistroDeComunicaciónLOGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerRegistroDeComunicaciónLOGToolStripMenuItem.Click
-        Dim log As String = IO.Path.Combine(SatfMyDocumentsDirecotry, CommunicationLogFile)
+        Dim log As String = IO.Path.Combine(SatfMyDocumentsDirectory, CommunicationLogFile)
         Try
             ' The system opens the text file with its own program for text files; under Mono that
             ' is the desktop's opener.
@@ -155,24 +155,18 @@ Partial Public Class Main
         Return True
     End Function
 
-    Private Sub PuertoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigFPToolStripMenuItem.Click, btnConfig.Click
+    Private Sub ConfigFPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigFPToolStripMenuItem.Click, btnConfig.Click
         ' The flag is cleared before the dialog opens, so a stale autodetect result from an
         ' earlier run cannot trigger the second refresh. If the dialog returns OK and also
         ' autodetected a port, the status is refreshed twice.
         Config.UsedAutodetectCommPort = False
         If Config.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'Chequeo de los estados para presentacion grafica
-            Dim fs = False
-            Dim js = False
-            Dim hrb = False
-            RefreshFPStatus(fs, js, hrb, False)
+            RefreshFPStatus(False, False, False, False)
         End If
 
         If Config.UsedAutodetectCommPort Then
-            Dim fs = False
-            Dim js = False
-            Dim hrb = False
-            RefreshFPStatus(fs, js, hrb, False)
+            RefreshFPStatus(False, False, False, False)
         End If
 
         ' This runs whether the dialog was accepted or cancelled.
@@ -201,10 +195,7 @@ Partial Public Class Main
         End If
 
         If CanShowMessage Then
-            Dim fs = False
-            Dim js = False
-            Dim hrb = False
-            RefreshFPStatus(fs, js, hrb, False)
+            RefreshFPStatus(False, False, False, False)
         End If
 
     End Sub
@@ -215,40 +206,38 @@ Partial Public Class Main
     Private Const CommunicationLogLibraryFile As String = "EpsonFiscalInterface.log"
     Private Const CommunicationLogFile As String = "registro_comunicacion.txt"
 
-    Private Sub delete_satf_desktop_shortcut_old_vesions()
+    Private Sub delete_satf_desktop_shortcut_old_versions()
         Try
             Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
             Dim current As String = My.Application.Info.Version.ToString()
             For Each shortcut As String In IO.Directory.GetFiles(desktop, "SATF*.lnk")
                 If Not IO.Path.GetFileName(shortcut).Contains(current) Then IO.File.Delete(shortcut)
             Next
-        Catch ex As Exception
-            Dim exDummy As Exception = ex
+        Catch
         End Try
     End Sub
 
-    Private Sub create_saft_desktop_folder()
+    Private Sub create_satf_desktop_folder()
         Try
             IO.Directory.CreateDirectory(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "SATF"))
-        Catch ex As Exception
-            Dim exDummy As Exception = ex
+        Catch
         End Try
     End Sub
 
     Private Sub create_satf_my_documents_directory()
-        SatfMyDocumentsDirecotry = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "SATF")
-        IO.Directory.CreateDirectory(SatfMyDocumentsDirecotry)
+        SatfMyDocumentsDirectory = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "SATF")
+        IO.Directory.CreateDirectory(SatfMyDocumentsDirectory)
     End Sub
 
     Private Sub create_satf_download_directory()
-        SatfMyDocumentsDirecotryDownload = IO.Path.Combine(SatfMyDocumentsDirecotry, "Descargas")
-        IO.Directory.CreateDirectory(SatfMyDocumentsDirecotryDownload)
-        download_directory.Text = SatfMyDocumentsDirecotryDownload
+        SatfMyDocumentsDirectoryDownload = IO.Path.Combine(SatfMyDocumentsDirectory, "Descargas")
+        IO.Directory.CreateDirectory(SatfMyDocumentsDirectoryDownload)
+        download_directory.Text = SatfMyDocumentsDirectoryDownload
     End Sub
 
     Private Sub create_satf_logo_directory()
-        SatfMyDocumentsDirecotryLogos = IO.Path.Combine(SatfMyDocumentsDirecotry, "Logos")
-        IO.Directory.CreateDirectory(SatfMyDocumentsDirecotryLogos)
+        SatfMyDocumentsDirectoryLogos = IO.Path.Combine(SatfMyDocumentsDirectory, "Logos")
+        IO.Directory.CreateDirectory(SatfMyDocumentsDirectoryLogos)
     End Sub
 
     ''' <summary>
@@ -259,7 +248,7 @@ Partial Public Class Main
         Dim library_log As String = IO.Path.Combine(FiscalPrinter.AppDirectory, CommunicationLogLibraryFile)
         If Not IO.File.Exists(library_log) Then Exit Sub
         log = IO.File.ReadAllText(library_log, System.Text.Encoding.Default)
-        IO.File.WriteAllText(IO.Path.Combine(SatfMyDocumentsDirecotry, CommunicationLogFile), log)
+        IO.File.WriteAllText(IO.Path.Combine(SatfMyDocumentsDirectory, CommunicationLogFile), log)
     End Sub
 
 #End Region

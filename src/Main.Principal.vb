@@ -37,8 +37,8 @@ Partial Public Class Main
 
         txtErrorWithoutConection.Text = StringErrorWithoutConection
 
-        Call delete_satf_desktop_shortcut_old_vesions()
-        Call create_saft_desktop_folder()
+        Call delete_satf_desktop_shortcut_old_versions()
+        Call create_satf_desktop_folder()
         Call create_satf_my_documents_directory()
         Call create_satf_download_directory()
         Call create_satf_logo_directory()
@@ -148,10 +148,9 @@ Partial Public Class Main
             End If
 
 
-        Catch ex As Exception
+        Catch
             ' An exception anywhere in this handler ends it without the status refresh and without
             ' a message.
-            Dim exDummy As Exception = ex
         End Try
 
     End Sub
@@ -163,10 +162,10 @@ Partial Public Class Main
         Dim EJMfull = False
         Dim EJMNearFull = False
 
-        Dim IsRecommendedConfirmDonwloads As Boolean = False
+        Dim IsRecommendedConfirmDownloads As Boolean = False
 
         ' Without a connection none of the flags is set, so no warning box appears.
-        Call RefreshFPStatus(EJMfull, EJMNearFull, IsRecommendedConfirmDonwloads)
+        Call RefreshFPStatus(EJMfull, EJMNearFull, IsRecommendedConfirmDownloads)
         ' The port is closed only after the status has been read, so every menu action ends with
         ' the port closed.
         Call DesconectarPuerto()
@@ -174,7 +173,7 @@ Partial Public Class Main
         ' The flags never combine: full and near full come from one Select Case on EJStatus, and
         ' the downloads check runs only when neither is set. If that changed, the later
         ' assignments would win: downloads over near full over full.
-        If (EJMfull Or EJMNearFull Or IsRecommendedConfirmDonwloads) Then
+        If (EJMfull Or EJMNearFull Or IsRecommendedConfirmDownloads) Then
 
             Call Beep()
             Call Beep()
@@ -189,7 +188,7 @@ Partial Public Class Main
                       "Si desea liberar espacio, en la memoria de transacciones, debería ir a la solapa [Descargas] e intentar realizar descargas y/o confirmar descargas."
             End If
 
-            If (IsRecommendedConfirmDonwloads = True) Then
+            If (IsRecommendedConfirmDownloads = True) Then
                 msg = "Existen varias descargas sin confirmar" + System.Environment.NewLine + System.Environment.NewLine +
                       "Se recomienda ir a la solapa [Descargas] y confirmar descargas."
             End If
@@ -269,7 +268,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub btnJournalStatus_Click(sender As Object, e As EventArgs) Handles btnJournalStatus.Click
-        FiscalPrinter.ReportJournalStus()
+        FiscalPrinter.ReportJournalStatus()
         Call CallBack_FinishProcessOfMainVerticalMenu()
     End Sub
 
@@ -346,14 +345,14 @@ Partial Public Class Main
 
     End Function
 
-    Sub RefreshFPStatus(Optional ByRef EJMfull As Boolean = False, Optional ByRef EJMNearFull As Boolean = False, Optional ByRef IsRecommendedConfirmDonwloads As Boolean = False, Optional ByVal OnlyStatus As Boolean = False)
+    Sub RefreshFPStatus(Optional ByRef EJMfull As Boolean = False, Optional ByRef EJMNearFull As Boolean = False, Optional ByRef IsRecommendedConfirmDownloads As Boolean = False, Optional ByVal OnlyStatus As Boolean = False)
 
         Dim msgShowPortError As Boolean = False
 
 
         ' Buttons are disabled here and re-enabled only at the end; an early Return added in
         ' between would leave them disabled.
-        Call DisableButttonsOnCommand()
+        Call DisableButtonsOnCommand()
 
         Call ResetFPStatus()
 
@@ -388,8 +387,8 @@ Partial Public Class Main
 
             ' Status words show as at least four hex digits, so 0xA3 shows as 00A3; PadLeft never
             ' truncates, so a wider value shows more digits.
-            lblFiscalSts.Text = "Estado Fiscal: " & Hex(FiscalPrinter.FiscalStatus).PadLeft(4, CChar("0"))
-            lblPrinterSts.Text = "Estado Impresora: " & Hex(FiscalPrinter.PrinterStatus).PadLeft(4, CChar("0"))
+            lblFiscalSts.Text = "Estado Fiscal: " & Hex(FiscalPrinter.FiscalStatus).PadLeft(4, "0"c)
+            lblPrinterSts.Text = "Estado Impresora: " & Hex(FiscalPrinter.PrinterStatus).PadLeft(4, "0"c)
 
             ' The button text is reset on every refresh, so it reads "Baja fiscal" only while the
             ' mode is fiscal (3). Mode values outside 0 to 3 leave lblModo empty from
@@ -556,7 +555,7 @@ Partial Public Class Main
             End Select
 
             'Estado de la impresora.
-            Select Case CUShort((FiscalPrinter.PrinterStatus And &H8000) >> 15)
+            Select Case (FiscalPrinter.PrinterStatus And &H8000) >> 15
                 Case 0
                     lblPrtOffline.ForeColor = System.Drawing.Color.Black
                     lblPrtOffline.Text = "Online"
@@ -566,7 +565,7 @@ Partial Public Class Main
             End Select
 
 
-            Select Case CUShort((FiscalPrinter.PrinterStatus And &H4000) >> 14)
+            Select Case (FiscalPrinter.PrinterStatus And &H4000) >> 14
                 Case 0
                     lblPrtError.ForeColor = System.Drawing.Color.Black
                     lblPrtError.Text = "Printer sin error"
@@ -575,7 +574,7 @@ Partial Public Class Main
                     lblPrtError.Text = "Printer error"
             End Select
 
-            Select Case CUShort((FiscalPrinter.PrinterStatus And &H2000) >> 13)
+            Select Case (FiscalPrinter.PrinterStatus And &H2000) >> 13
                 Case 0
                     lblCoverOpen.ForeColor = System.Drawing.Color.Black
                     lblCoverOpen.Text = "Tapa de la impresora cerrada"
@@ -584,7 +583,7 @@ Partial Public Class Main
                     lblCoverOpen.Text = "Tapa de la impresora abierta"
             End Select
 
-            Select Case CUShort((FiscalPrinter.PrinterStatus And &H1000) >> 12)
+            Select Case (FiscalPrinter.PrinterStatus And &H1000) >> 12
                 Case 0
                     lblCashDrawer.ForeColor = System.Drawing.Color.Black
                     lblCashDrawer.Text = "Cajon de dinero cerrado"
@@ -596,7 +595,7 @@ Partial Public Class Main
             ' Bits 9 and 10 hold the station and bits 7 and 8 the wait state, each shifted down to
             ' 0..3. Example: PrinterStatus &H8201 reads as offline (bit 15), station 1 (slip) and
             ' receipt paper 1 (low).
-            Select Case CUShort((FiscalPrinter.PrinterStatus And &H600) >> 9)
+            Select Case (FiscalPrinter.PrinterStatus And &H600) >> 9
                 Case 0
                     'Recibo
                     lblPrtStation.Text = "Receipt (Recibos)"
@@ -613,7 +612,7 @@ Partial Public Class Main
 
             ' A wait value of 3 has no case and leaves the label empty; the same holds for a paper
             ' value of 3 below.
-            Select Case CUShort((FiscalPrinter.PrinterStatus And &H180) >> 7)
+            Select Case (FiscalPrinter.PrinterStatus And &H180) >> 7
                 Case 0
                     'Estado normal
                     lblWaitStatus.ForeColor = System.Drawing.Color.Black
@@ -628,7 +627,7 @@ Partial Public Class Main
                     lblWaitStatus.Text = "A la espera de remocion de papel"
             End Select
 
-            Select Case CUShort(FiscalPrinter.PrinterStatus And &H3)
+            Select Case FiscalPrinter.PrinterStatus And &H3
                 Case 0
                     'Ok, no hay problemas con el papel
                     lblRcptPaper.ForeColor = System.Drawing.Color.Black
@@ -645,7 +644,7 @@ Partial Public Class Main
 
 
             ' With OnlyStatus True the reports and recommendations are skipped, so
-            ' IsRecommendedConfirmDonwloads stays False and Info1 to Info7 stay as just cleared.
+            ' IsRecommendedConfirmDownloads stays False and Info1 to Info7 stay as just cleared.
             If Not OnlyStatus Then
                 Dim strTodo1 = ""
                 Dim strTodo2 = ""
@@ -726,7 +725,7 @@ Partial Public Class Main
 
 
                     Else
-                        IsRecommendedConfirmDonwloads = ShowRecomendationConfirmDonwloads()
+                        IsRecommendedConfirmDownloads = ShowRecomendationConfirmDownloads()
 
                     End If
                 End If
@@ -750,17 +749,16 @@ Partial Public Class Main
         ' Log writing and the logging restart are wrapped so a failure there still reaches the
         ' button re-enable below.
         Try
-            Dim test_string As String = ""
-            Call _create_communication_log(test_string)
+            Dim log As String = ""
+            Call _create_communication_log(log)
             ' Stop and activate are paired so event logging is active again after every refresh,
             ' as it is after Main_Load.
             Call FiscalPrinter.RegistroDeEventosDeComunicacion_Detener()
             Call FiscalPrinter.RegistroDeEventosDeComunicacion_Activar()
-        Catch ex As Exception
-            Dim exDummy As Exception = ex
+        Catch
         End Try
 
-        Call EnableButttonsAfterCommand()
+        Call EnableButtonsAfterCommand()
 
     End Sub
 
@@ -834,10 +832,9 @@ Partial Public Class Main
 
             End If
 
-        Catch ex As Exception
+        Catch
             ' Any exception returns False, so a failed read lets btnZ_Click go ahead with the
             ' closure.
-            Dim exDummy As Exception = ex
 
         End Try
 
@@ -887,7 +884,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Function ShowRecomendationConfirmDonwloads() As Boolean
+    Private Function ShowRecomendationConfirmDownloads() As Boolean
 
         Dim isRangoValido = False
         Dim inicioRango = ""
@@ -921,7 +918,7 @@ Partial Public Class Main
             cierreZestimadoFinRango = Convert.ToInt32(dtfa)
 
             Dim hasRecomendation = False
-            Dim dateString = DateTime.ParseExact(inicioRango, "ddMMyy", System.Globalization.CultureInfo.InvariantCulture)
+            Dim fechaInicioRango = DateTime.ParseExact(inicioRango, "ddMMyy", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim inicioCierreZ = Convert.ToInt32(finRango)
             ' finRango is read as a Z closure number and compared with the last Z closure in
@@ -936,7 +933,7 @@ Partial Public Class Main
             ' The day gap uses the printer's own date, not the PC clock, and is made absolute, so
             ' a range start after the printer date also counts. Example: a gap of 190 days is
             ' above 180 and recommends confirming even when the Z gap is small.
-            Dim calculoDias As Double = CType((NewDate - dateString).TotalDays, Double)
+            Dim calculoDias As Double = (NewDate - fechaInicioRango).TotalDays
             calculoDias = Math.Abs(calculoDias)
             If (calculoDias > 180) Then
                 hasRecomendation = True

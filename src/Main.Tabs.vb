@@ -7,7 +7,7 @@ Partial Public Class Main
 
     Private Sub btnSaveEvents_Click(sender As Object, e As EventArgs) Handles btnSaveEvents.Click
         dlgSaveEvents.Title = "Seleccionar destino"
-        dlgSaveEvents.InitialDirectory = My.Computer.FileSystem.CombinePath(SatfMyDocumentsDirecotry, ".")
+        dlgSaveEvents.InitialDirectory = My.Computer.FileSystem.CombinePath(SatfMyDocumentsDirectory, ".")
         dlgSaveEvents.Filter = "Archivo de texto (*.TXT)|*.TXT"
         dlgSaveEvents.FilterIndex = 2
         ' Restores the process current directory after the dialog closes, so later relative paths
@@ -68,7 +68,7 @@ Partial Public Class Main
     ''' </summary>
     Private Sub SaveTextAs(ByVal title As String, ByVal file_name As String, ByVal text As String)
         Using dialog As New SaveFileDialog With {.Title = title,
-                                                 .InitialDirectory = SatfMyDocumentsDirecotry,
+                                                 .InitialDirectory = SatfMyDocumentsDirectory,
                                                  .Filter = "Archivo de texto (*.txt)|*.txt|Todos los archivos (*.*)|*.*",
                                                  .FileName = file_name,
                                                  .RestoreDirectory = True}
@@ -454,7 +454,7 @@ Partial Public Class Main
 
     Private Sub btnLoadCAF_Click(sender As Object, e As EventArgs) Handles btnLoadCAF.Click
         Using dialog As New OpenFileDialog With {.Title = "Cargar CAF",
-                                                 .InitialDirectory = SatfMyDocumentsDirecotry,
+                                                 .InitialDirectory = SatfMyDocumentsDirectory,
                                                  .Filter = "Archivo de texto (*.txt)|*.txt|Todos los archivos (*.*)|*.*"}
             If dialog.ShowDialog() = DialogResult.OK Then
                 txtCAF.Text = IO.File.ReadAllText(dialog.FileName)
@@ -915,7 +915,7 @@ Partial Public Class Main
 
     Private Sub logoBrowse_Click(sender As Object, e As EventArgs) Handles logoBrowse.Click
         Using dialog As New OpenFileDialog With {.Title = "Seleccionar logo",
-                                                 .InitialDirectory = SatfMyDocumentsDirecotryLogos,
+                                                 .InitialDirectory = SatfMyDocumentsDirectoryLogos,
                                                  .Filter = "Imágenes (*.bmp;*.png;*.jpg)|*.bmp;*.png;*.jpg;*.jpeg|Todos los archivos (*.*)|*.*"}
             If dialog.ShowDialog() = DialogResult.OK Then
                 logoPath.Text = dialog.FileName
@@ -991,7 +991,7 @@ Partial Public Class Main
     ''' </summary>
     Private Sub LoadCertificate(ByVal title As String, ByVal cert_type As String)
         Using dialog As New OpenFileDialog With {.Title = title,
-                                                 .InitialDirectory = SatfMyDocumentsDirecotry,
+                                                 .InitialDirectory = SatfMyDocumentsDirectory,
                                                  .Filter = "Certificados (*.crt;*.pem;*.cer)|*.crt;*.pem;*.cer|Todos los archivos (*.*)|*.*",
                                                  .AutoUpgradeEnabled = Not chkRenovationBasicBrowser.Checked}
             If dialog.ShowDialog() <> DialogResult.OK Then Exit Sub
@@ -1241,7 +1241,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub pendrive_ranges_button_search_Click(sender As Object, e As EventArgs) Handles pendrive_ranges_button_search.Click
-        Using dialog As New OpenFileDialog With {.Title = "Archivo de períodos", .InitialDirectory = SatfMyDocumentsDirecotry}
+        Using dialog As New OpenFileDialog With {.Title = "Archivo de períodos", .InitialDirectory = SatfMyDocumentsDirectory}
             If dialog.ShowDialog() = DialogResult.OK Then
                 pendrive_ranges_path.Text = dialog.FileName
             End If
