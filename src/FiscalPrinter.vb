@@ -3190,20 +3190,17 @@ Module FiscalPrinter
     'EXPORTA DLL
     'extern "C" INTERFACE_API int ConsultarDescargasSinConfirmar(char *respuesta_hasta_fecha, int respuesta_hasta_fecha_largo_maximo, char *respuesta_hasta_z, int respuesta_hasta_z_largo_maximo)
     Dim dll_error As Integer = 0
-    Dim tmp As String = ""
-    Dim hasta1 As New System.Text.StringBuilder(MAX_DESCRIPTION)
-    hasta1.Clear()
-    Dim hasta2 As New System.Text.StringBuilder(MAX_DESCRIPTION)
-    hasta2.Clear()
-    dll_error = ConsultarDescargasSinConfirmar(hasta1, MAX_DESCRIPTION, hasta2, MAX_DESCRIPTION)
+    Dim respuesta_hasta_fecha As New System.Text.StringBuilder(MAX_DESCRIPTION)
+    respuesta_hasta_fecha.Clear()
+    Dim respuesta_hasta_z As New System.Text.StringBuilder(MAX_DESCRIPTION)
+    respuesta_hasta_z.Clear()
+    dll_error = ConsultarDescargasSinConfirmar(respuesta_hasta_fecha, MAX_DESCRIPTION, respuesta_hasta_z, MAX_DESCRIPTION)
     If (dll_error <> 0) Then
       Return False
     End If
     Try
-      tmp = hasta1.ToString
-      hasta_fecha = tmp.Substring(0, 6)
-      tmp = hasta2.ToString
-      hasta_z = tmp.Substring(0, 4)
+      hasta_fecha = respuesta_hasta_fecha.ToString.Substring(0, 6)
+      hasta_z = respuesta_hasta_z.ToString.Substring(0, 4)
     Catch ex As Exception
       Return False
     End Try

@@ -40,11 +40,8 @@ Partial Public Class Main
 #Region " SAF / S-BF "
 
     Private Sub PasteSAF()
-        Dim SAFText As String = ""
-
         ' GetText returns an empty string when the clipboard holds no text, which clears txtSAF.
-        SAFText = My.Computer.Clipboard.GetText
-        txtSAF.Text = SAFText
+        txtSAF.Text = My.Computer.Clipboard.GetText
 
         VisualEffect_Select_SAF()
     End Sub
@@ -132,8 +129,8 @@ Partial Public Class Main
 
     Private Sub btnGetHT_Click(sender As Object, e As EventArgs) Handles btnGetHT.Click
         Dim i As Integer = 1
-        Dim PH As String = ""
-        Dim ControlOption As Boolean
+        Dim TextLine As String = ""
+        Dim StatusOk As Boolean
 
         TextBox1.Clear()
         TextBox2.Clear()
@@ -141,8 +138,8 @@ Partial Public Class Main
 
         ' A False status returns before any header or trailer is read. The boxes have already been
         ' cleared by then.
-        ControlOption = FiscalPrinter.GetStatus()
-        If ControlOption = False Then
+        StatusOk = FiscalPrinter.GetStatus()
+        If StatusOk = False Then
             Exit Sub
         End If
 
@@ -150,21 +147,21 @@ Partial Public Class Main
         ' positions are skipped, and the trailer loop then reads nothing either.
         While i <= 20
             If FiscalPrinter.ReturnCode = 0 Then
-                PH = FiscalPrinter.GetHeader(i)
+                TextLine = FiscalPrinter.GetHeader(i)
                 If i < 10 Then
-                    TextBox1.AppendText(PH + Environment.NewLine)
+                    TextBox1.AppendText(TextLine + Environment.NewLine)
                 End If
                 If i = 10 Then
                     ' The tenth line gets no trailing newline so the box holds exactly ten lines.
                     ' A trailing newline would add an empty eleventh entry to Lines.
-                    TextBox1.AppendText(PH)
+                    TextBox1.AppendText(TextLine)
                 End If
                 If i > 10 And i < 20 Then
-                    TextBox2.AppendText(PH + Environment.NewLine)
+                    TextBox2.AppendText(TextLine + Environment.NewLine)
                 End If
                 If i = 20 Then
                     ' No trailing newline, for the same ten-line reason as position 10.
-                    TextBox2.AppendText(PH)
+                    TextBox2.AppendText(TextLine)
                 End If
             End If
             i = i + 1
@@ -173,13 +170,13 @@ Partial Public Class Main
         i = 1
         While i <= 10
             If FiscalPrinter.ReturnCode = 0 Then
-                PH = FiscalPrinter.GetTrailer(i)
+                TextLine = FiscalPrinter.GetTrailer(i)
                 If i < 10 Then
-                    TextBox3.AppendText(PH + Environment.NewLine)
+                    TextBox3.AppendText(TextLine + Environment.NewLine)
                 End If
                 If i = 10 Then
                     ' No trailing newline, for the same ten-line reason as the header boxes.
-                    TextBox3.AppendText(PH)
+                    TextBox3.AppendText(TextLine)
                 End If
             End If
             i = i + 1
@@ -193,26 +190,26 @@ Partial Public Class Main
     Private Sub btnSendHeaders1_Click(sender As Object, e As EventArgs) Handles btnSendHeaders1.Click
         Dim i As Integer
         Dim MsgBox_Result As MsgBoxResult
-        Dim Temp As String()
+        Dim TextLines As String()
 
         Using New Centered_MessageBox(Me)
             MsgBox_Result = MsgBox("Atención: Se setearan las lineas de encabezados correspondientes al emisor. ¿Desea continuar?", MsgBoxStyle.YesNo, "¡Advertencia!")
         End Using
 
         If MsgBox_Result = MsgBoxResult.Yes Then
-            Temp = TextBox1.Lines
+            TextLines = TextBox1.Lines
             ' Forces exactly ten entries (indexes 0 to 9): extra lines in the box are dropped and
             ' missing ones become Nothing. With three typed lines, positions 4 to 10 are sent
             ' Nothing. An empty box gives ten Nothing entries.
-            ReDim Preserve Temp(9)
+            ReDim Preserve TextLines(9)
             ' The result is ignored, but the call sets ReturnCode, which gates the first
             ' SetHeader. After any failed write the rest are skipped, because nothing else in the
             ' loop changes ReturnCode.
             FiscalPrinter.GetStatus()
-            For i = 0 To Temp.GetUpperBound(0)
+            For i = 0 To TextLines.GetUpperBound(0)
                 If FiscalPrinter.ReturnCode = 0 Then
                     ' Header positions are one-based, while the array index is zero-based.
-                    FiscalPrinter.SetHeader(i + 1, Temp(i))
+                    FiscalPrinter.SetHeader(i + 1, TextLines(i))
                 End If
             Next
         End If
@@ -225,7 +222,7 @@ Partial Public Class Main
     Private Sub btnSendHeaders2_Click(sender As Object, e As EventArgs) Handles btnSendHeaders2.Click
         Dim i As Integer
         Dim MsgBox_Result As MsgBoxResult
-        Dim Temp As String()
+        Dim TextLines As String()
 
         Using New Centered_MessageBox(Me)
             MsgBox_Result = MsgBox("Atención: Se setearan las lineas de encabezados correspondientes al cliente. ¿Desea continuar?",
@@ -233,15 +230,15 @@ Partial Public Class Main
         End Using
 
         If MsgBox_Result = MsgBoxResult.Yes Then
-            Temp = TextBox2.Lines
+            TextLines = TextBox2.Lines
             ' Same ten-entry rule as the issuer header block. Index 0 to 9 maps to positions 11 to
             ' 20 through the +11 below.
-            ReDim Preserve Temp(9)
+            ReDim Preserve TextLines(9)
             FiscalPrinter.GetStatus()
-            For i = 0 To Temp.GetUpperBound(0)
+            For i = 0 To TextLines.GetUpperBound(0)
                 If FiscalPrinter.ReturnCode = 0 Then
                     ' Index 0 maps to position 11, and index 9 maps to position 20.
-                    FiscalPrinter.SetHeader(i + 11, Temp(i))
+                    FiscalPrinter.SetHeader(i + 11, TextLines(i))
                 End If
             Next
         End If
@@ -254,7 +251,7 @@ Partial Public Class Main
     Private Sub btnSendTrailers1_Click(sender As Object, e As EventArgs) Handles btnSendTrailers1.Click
         Dim i As Integer
         Dim MsgBox_Result As MsgBoxResult
-        Dim Temp As String()
+        Dim TextLines As String()
 
         Using New Centered_MessageBox(Me)
             MsgBox_Result = MsgBox("Atención: Se setearan las lineas de cola. ¿Desea continuar?",
@@ -262,13 +259,13 @@ Partial Public Class Main
         End Using
 
         If MsgBox_Result = MsgBoxResult.Yes Then
-            Temp = TextBox3.Lines
+            TextLines = TextBox3.Lines
             ' Same ten-entry rule. Trailers use positions 1 to 10.
-            ReDim Preserve Temp(9)
+            ReDim Preserve TextLines(9)
             FiscalPrinter.GetStatus()
-            For i = 0 To Temp.GetUpperBound(0)
+            For i = 0 To TextLines.GetUpperBound(0)
                 If FiscalPrinter.ReturnCode = 0 Then
-                    FiscalPrinter.SetTrailer(i + 1, Temp(i))
+                    FiscalPrinter.SetTrailer(i + 1, TextLines(i))
                 End If
             Next
         End If
@@ -430,12 +427,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub PasteCAF()
-        Dim CAFText As String = ""
-
         ' An empty clipboard gives an empty CAF. The send handler rejects that case through its
         ' length check.
-        CAFText = My.Computer.Clipboard.GetText
-        txtCAF.Text = CAFText
+        txtCAF.Text = My.Computer.Clipboard.GetText
 
         VisualEffect_Select_CAF()
     End Sub
@@ -483,14 +477,14 @@ Partial Public Class Main
 #Region " Preferencias "
 
     Private Sub btnGetPref_Click(sender As Object, e As EventArgs) Handles btnGetPref.Click
-        Dim ControlOption As Boolean
+        Dim StatusOk As Boolean
 
         ' Cleared first so values from a previously selected receipt type don't linger in controls
         ' that this type does not fill.
         limpiarPreferencias()
 
-        ControlOption = FiscalPrinter.GetStatus()
-        If ControlOption = False Then
+        StatusOk = FiscalPrinter.GetStatus()
+        If StatusOk = False Then
             Exit Sub
         End If
 
@@ -600,11 +594,11 @@ Partial Public Class Main
     End Sub
 
     Private Sub btnSetPref_Click(sender As Object, e As EventArgs) Handles btnSetPref.Click
-        Dim ControlOption As Boolean
+        Dim StatusOk As Boolean
 
-        ControlOption = FiscalPrinter.GetStatus()
+        StatusOk = FiscalPrinter.GetStatus()
         ' A False status returns before anything is written to the printer.
-        If ControlOption = False Then
+        If StatusOk = False Then
             Exit Sub
         End If
 
