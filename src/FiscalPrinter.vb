@@ -1402,7 +1402,7 @@ Module FiscalPrinter
 #Region "Press-button: CANCEL"
   ''' <summary>
   ''' Sends every cancel command whatever is open, and a failure does not stop the rest. The list
-  ''' includes &amp;H8F6, the abort Reprint uses, and &amp;H439 (1081), the abort RenovarCertCF
+  ''' includes &amp;H8F6, the abort Reprint uses, and &amp;H439, the abort RenovarCertCF
   ''' uses. GetStatus at the end refreshes the status fields after the cancels.
   ''' </summary>
   Public Sub CancelAll()
@@ -1576,7 +1576,7 @@ Module FiscalPrinter
   End Sub
   ''' <summary>
   ''' cert_type selects the extension of the request: "cf" sends 0, "cc" 4 and "ssl_comm" 8;
-  ''' anything else returns False without sending. The decimal codes are &amp;H436 for the request,
+  ''' anything else returns False without sending. The codes are &amp;H436 for the request,
   ''' &amp;H437 for data, &amp;H438 for close and &amp;H439 for abort. Any failure after the request
   ''' sends the abort.
   ''' </summary>
@@ -1599,7 +1599,7 @@ Module FiscalPrinter
       '
       '   Pedido de solicitud de certificado
       '
-      rc = Send(1078, extension)
+      rc = Send(&H436, extension)
       If rc = False Then
         Return False
       End If
@@ -1621,11 +1621,11 @@ Module FiscalPrinter
         '          
         '   Enviar los bytes del certificado hasta que quede completo.
         '
-        rc = Send(1079, 0, cert_packet)
+        rc = Send(&H437, 0, cert_packet)
         If rc = False Then
           cert_reader.Close()
           cert_reader.Dispose()
-          Send(1081, 0)
+          Send(&H439, 0)
           Return False
         End If
       End While
@@ -1636,9 +1636,9 @@ Module FiscalPrinter
       '
       '   Cierre de la carga de certificados.
       '   
-      rc = Send(1080, 0)
+      rc = Send(&H438, 0)
       If rc = False Then
-        Send(1081, 0)
+        Send(&H439, 0)
         Return False
       End If
       '
@@ -3582,7 +3582,7 @@ Module FiscalPrinter
     Dim lastpacket As Boolean = True
 
     Dim actual As String = ""
-    rc = Send(1082, 0, tipo_certificado)
+    rc = Send(&H43A, 0, tipo_certificado)
     If rc = False Then
       Return ""
     End If
@@ -3591,7 +3591,7 @@ Module FiscalPrinter
     '
     While (lastpacket = True) And (rc = True)
 
-      If rc Then rc = Send(1083, 0)
+      If rc Then rc = Send(&H43B, 0)
       actual = actual + GetExtraField(1)
       lastpacket = GetBoolExtraField(2)
 
@@ -3602,9 +3602,9 @@ Module FiscalPrinter
     '	2	logical	Restan datos por enviar (S/N)
     '   
     If rc Then
-      rc = Send(1084, 0)
+      rc = Send(&H43C, 0)
     Else
-      Send(1085, 0)
+      Send(&H43D, 0)
       Return ""
     End If
     Return actual
@@ -3686,7 +3686,7 @@ Module FiscalPrinter
     ' 13  Jr  Tabla de códigos       integer RW      Ver ESC/POS
     ' 14  Js  Intensidad de impresión       boolean RW      1 - ON, 0 - OFF
     ' 15  Jt  Densidad de impresión     integer RW      00…255
-    rc = Send(522, flag)
+    rc = Send(&H20A, flag)
     '
     ' Un Puro If para salir del metodo
     '
@@ -3747,7 +3747,7 @@ Module FiscalPrinter
   End Function
 
   ''' <summary>
-  ''' Each helper sends its own 523 (&amp;H20B), so the command goes out four times. not_status_info
+  ''' Each helper sends its own &amp;H20B, so the command goes out four times. not_status_info
   ''' covers only the first of them.
   ''' </summary>
   Public Function DownloadsQtyAndFiscalizationQty(Optional ByVal not_status_info As Boolean = False) As String
@@ -3792,13 +3792,13 @@ Module FiscalPrinter
   End Function
 
   ''' <summary>
-  ''' 523 is &amp;H20B, the same command GetLastFMMClosureZ sends; the remainder is read from field
+  ''' &amp;H20B is the same command GetLastFMMClosureZ sends; the remainder is read from field
   ''' 5.
   ''' </summary>
   Public Function ObtenerRemanenteCierreZdeFMM(ByRef cierre_z As String) As Boolean
     Dim restosZ As Integer = 0
     Try
-      If Send(523, 0) = False Then
+      If Send(&H20B, 0) = False Then
         Return False
       End If
       cierre_z = GetExtraField(5)
@@ -3822,7 +3822,7 @@ Module FiscalPrinter
 
   Public Function ObtenerCantidadDescargasHistoricas(ByRef qty As String) As Boolean
     Try
-      If Send(523, 0) = False Then
+      If Send(&H20B, 0) = False Then
         Return False
       End If
       qty = GetExtraField(2)
@@ -3834,7 +3834,7 @@ Module FiscalPrinter
 
   Public Function ObtenerCantidadBajasAltasFiscalesHistoricas(ByRef qty_unfis As String, ByRef qty_fis As String) As Boolean
     Try
-      If Send(523, 0) = False Then
+      If Send(&H20B, 0) = False Then
         Return False
       End If
       qty_unfis = GetExtraField(4)
@@ -3847,7 +3847,7 @@ Module FiscalPrinter
 
   Public Function ObtenerCantidadCierreZHistorica(ByRef qty As String) As Boolean
     Try
-      If Send(523, 0) = False Then
+      If Send(&H20B, 0) = False Then
         Return False
       End If
       qty = GetExtraField(1)
@@ -3860,7 +3860,7 @@ Module FiscalPrinter
 
 #Region "DOWNLOAD: OBTENER FECHA Y HORA RTC"
   ''' <summary>
-  ''' 1282 is &amp;H502. The date field ddMMyy becomes dd/MM/yyyy, and the time HHmmss becomes
+  ''' The date field ddMMyy becomes dd/MM/yyyy, and the time HHmmss becomes
   ''' HH:mm:ss. An unconfigured or malformed value makes ParseExact or Substring throw; both outputs
   ''' then hold an RTF error line and the function returns False. Two-digit years follow the
   ''' invariant calendar's rule here, while the formatters further down always prefix "20".
@@ -3870,7 +3870,7 @@ Module FiscalPrinter
     ' Extra field #	Key      Type	       Values
     '	1	        Date    "date"	    In case of unconfigured date: 0xFFFFFF. dd/mm/yy granularity
     ' 	2	        Time 	 "time"
-    Dim rc As Boolean = Send(1282, 0)
+    Dim rc As Boolean = Send(&H502, 0)
     If (rc = True) Then
       Try
         Dim dt As DateTime = DateTime.ParseExact(GetExtraField(1), "ddMMyy", System.Globalization.CultureInfo.InvariantCulture)
@@ -3982,7 +3982,7 @@ Module FiscalPrinter
 #Region "REPORTE DE STATUS DE MEMORIA DE TRANSACCIONES"
 
   ''' <summary>
-  ''' 2051 is &amp;H803, the command in the comment above. On success only a line break is returned.
+  ''' On success only a line break is returned.
   ''' </summary>
   Public Function ReportJournalStatus() As String
     '  042      0x803 Get status Journal                                      R 		Flags 1 Add Extra Fields 4
@@ -3990,7 +3990,7 @@ Module FiscalPrinter
     '	      0x0000	0x0000	Status of the Journal
 
     Dim msg = ""
-    If Send(2051, 3104) Then
+    If Send(&H803, &HC20) Then
       msg = "" + vbNewLine
     End If
     '
@@ -4197,8 +4197,8 @@ Module FiscalPrinter
 
 
     ' The six fields above are taken before GetFile runs, because GetExtraField reads the answer
-    ' of the last command sent. cert_type goes as decimal text in the only field of 1082.
-    cert_info = GetFile(1082, 1083, 1084, cert_type.ToString)
+    ' of the last command sent. cert_type goes as decimal text in the only field of &H43A.
+    cert_info = GetFile(&H43A, &H43B, &H43C, cert_type.ToString)
 
     Dim certificado_afip_desde_str As String = _convertddmmyy_to_date_string(certificado_afip_desde)
     Dim certificado_afip_hasta_str As String = _convertddmmyy_to_date_string(certificado_afip_hasta)
