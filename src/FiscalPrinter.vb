@@ -9,7 +9,7 @@ Module FiscalPrinter
   '
   '  Constantes de Flags
   '
-  Public Const ERROR_MAXIMUM_NUMBER_SUPPORTED = 2147483647
+  Public Const ERROR_MAXIMUM_NUMBER_SUPPORTED = Integer.MaxValue
   Public Const DE1 = "Descripcion Extra #1"
   Public Const DE2 = "Descripcion Extra #2"
   Public Const DE3 = "Descripcion Extra #3"
